@@ -177,7 +177,7 @@ Partial Public Class Table
             ' Index 0 of both arrays is never used.
             Card.Tag = CShort(t)
             Card.Parent = Me
-            AddHandler Card.Click, AddressOf CardClick
+            AddHandler Card.Click, AddressOf card_click
             CDs(t) = Card
             CDs(t).Visible = False
             Cards(t).Position = WH.InStock

@@ -355,35 +355,35 @@ Partial Public Class Table
     End Sub
 
     ''' <summary>
-    ''' Returns the first card Who holds in the suit's block (hearts 1-13, spades 14-26, diamonds
-    ''' 27-39, clubs 40-52). The first index in the block is treated as the lowest card. Returns 0,
+    ''' Returns the first card Who holds in the suit's block (diamonds 1-13, clubs 14-26, hearts
+    ''' 27-39, spades 40-52). The first index in the block is treated as the lowest card. Returns 0,
     ''' not -1, when Who has none of the suit.
     ''' </summary>
     Private Function LowestCardSuitHighNT(ByVal TheSuit As Suits, ByVal Who As WH) As Integer
         LowestCardSuitHighNT = 0
         Select Case TheSuit
-            Case Suits.Heart
+            Case Suits.Diamonds
                 For A = 1 To 13
                     If Cards(A).Position = Who Then
                         LowestCardSuitHighNT = A
                         Exit For
                     End If
                 Next
-            Case Suits.Spade
+            Case Suits.Clubs
                 For A = 14 To 26
                     If Cards(A).Position = Who Then
                         LowestCardSuitHighNT = A
                         Exit For
                     End If
                 Next
-            Case Suits.Diamond
+            Case Suits.Hearts
                 For A = 27 To 39
                     If Cards(A).Position = Who Then
                         LowestCardSuitHighNT = A
                         Exit For
                     End If
                 Next
-            Case Suits.Club
+            Case Suits.Spades
                 For A = 40 To 52
                     If Cards(A).Position = Who Then
                         LowestCardSuitHighNT = A
