@@ -112,7 +112,7 @@ Partial Public Class Table
             DeleteChecks()
             CarryOn = True
             High(1) = False
-            High(2) = False
+            Low(1) = False
             GroupBoxBid.Visible = False
             Exit Sub
         End If

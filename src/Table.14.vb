@@ -303,6 +303,7 @@ Partial Public Class Table
         Next
         TeamBidP = 0
         TeamBidW = 0
+        BidWinner = CType(0, WH)
 
         CarryOn = False
         GettingDealer = False

@@ -8,8 +8,8 @@ Public Class StartTests
                  Dim T = TheTable()
                  Assert.Contains(" You have 6 more free playing sessions", Captions)
                  Assert.True(T.Visible)
-                 Assert.Equal({"Sam", "Robin", "Casey", "Morgan"}, {T.LblPlayer.Text, T.LblWest.Text, T.LblNorth.Text, T.LblEast.Text})
-                 Assert.Contains("Sam hello and Welcome to Bid Whist.", T.StatusArea.Text)
+                 Assert.Equal({"Sam", "Robin", "Casey", "Morgan"}, StartView.Take(4))
+                 Assert.StartsWith("Sam hello and Welcome to Bid Whist.", StartView(4))
              End Sub)
     End Sub
 

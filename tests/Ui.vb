@@ -5,18 +5,27 @@
 ''' </summary>
 Friend Module Ui
 
+    ' The program plays each trick, and each hand, inside the one before it, so the thread that
+    ' runs it gets a main thread's room and more.
     Private ReadOnly Jobs As New Concurrent.BlockingCollection(Of Action)
     Private ReadOnly Worker As Threading.Thread = StartWorker()
 
     Private Function StartWorker() As Threading.Thread
         Dim T As New Threading.Thread(Sub()
+                                          Application.SetUnhandledExceptionMode(UnhandledExceptionMode.ThrowException)
                                           For Each Job In Jobs.GetConsumingEnumerable()
                                               Job()
                                           Next
-                                      End Sub)
+                                      End Sub, 256 * 1024 * 1024)
         T.SetApartmentState(Threading.ApartmentState.STA)
         T.IsBackground = True
         T.Start()
+        ' Forms left to the finalizers when the tests' domain unloads fail there under Mono.
+        AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() OnUi(Sub()
+                                                                         For Each F In Application.OpenForms.Cast(Of Form)().Concat(Seen).ToList()
+                                                                             F.Dispose()
+                                                                         Next
+                                                                     End Sub)
         Return T
     End Function
 
@@ -74,6 +83,9 @@ Friend Module Ui
         Loop
     End Sub
 
+    ' The four names and the status area as the table first showed them.
+    Public StartView As String()
+
     ''' <summary>The table as the program starts it: Table_Load shows the trial dialog, and
     ''' "Free Play Session" is clicked.</summary>
     Public Function TheTable() As Table
@@ -85,6 +97,7 @@ Friend Module Ui
         If Not T.Visible Then
             WhenShown(Function(F) TypeOf F Is FrmRegister, Sub(F) DirectCast(F, FrmRegister).BtnPlayFree.PerformClick())
             T.Show()
+            StartView = {T.LblPlayer.Text, T.LblWest.Text, T.LblNorth.Text, T.LblEast.Text, T.StatusArea.Text}
         End If
         Return T
     End Function
@@ -105,6 +118,13 @@ Friend Module Ui
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(CDs(Index), {New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
     End Sub
 
+    ''' <summary>Puts the cards in Who's hand, or the kitty.</summary>
+    Public Sub Give(ByVal Who As WH, ByVal ParamArray Indexes() As Integer)
+        For Each i In Indexes
+            Cards(i).Position = Who
+        Next
+    End Sub
+
     Public Function Held(ByVal Who As WH) As Integer
         Return Enumerable.Range(1, 54).Count(Function(i) Cards(i).Position = Who)
     End Function
@@ -113,16 +133,16 @@ Friend Module Ui
     Public Sub NoGame()
         TheTable()
         Playing = False
+        StopWhen = Nothing
         GameStarted = False
+        SwapNum = 0
         BidWinner = 0
         Run("ClearForNextRound")
     End Sub
 
-    ' While Playing is set, South answers whenever the game waits: bids with the BidChoice
-    ' buttons (passes when there are none), discards the first six cards it may, plays the first
-    ' card it may, and clicks "Carry On". When StopWhen holds, the game is left by a GameStopped.
+    ' While Playing is set, South answers whenever the game waits: passes in the bidding, discards
+    ' the first six cards it may, plays the first card it may, and clicks "Carry On". When StopWhen holds, the game is left by a GameStopped.
     Public Playing As Boolean
-    Public BidChoice As String()
     Public StopWhen As Func(Of Boolean)
     Private Busy As Boolean
 
@@ -131,51 +151,77 @@ Friend Module Ui
     End Class
 
     Private Sub Watch_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Watch.Tick
-        For Each F In Application.OpenForms.Cast(Of Form)().ToList()
+        ' The newest dialog first, one a tick: a dialog may open another while it loads.
+        For Each F In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
             If TypeOf F Is Table OrElse Seen.Contains(F) OrElse Not F.Visible Then Continue For
+            Dim Handler = Handlers.FirstOrDefault(Function(H) H.Key(F))
+            Dim Buttons = Controls(F).OfType(Of Button)().Select(Function(B) B.Text.Replace("&", "")).ToList()
+            If Handler.Key Is Nothing AndAlso Not Buttons.Contains("OK") AndAlso Not Buttons.Contains("No") Then Continue For
             Seen.Add(F)
             Captions.Add(F.Text)
-            Dim Handler = Handlers.FirstOrDefault(Function(H) H.Key(F))
             If Handler.Key IsNot Nothing Then
                 Handlers.Remove(Handler)
+                Handover()
                 Handler.Value.Invoke(F)
-            ElseIf Controls(F).OfType(Of Button)().Any(Function(B) B.Text.Replace("&", "") = "No") Then
-                Press(F, "No")
-            ElseIf Controls(F).OfType(Of Button)().Any(Function(B) B.Text.Replace("&", "") = "OK") Then
-                Press(F, "OK")
+            Else
+                Press(F, If(Buttons.Contains("No"), "No", "OK"))
             End If
+            Exit For
         Next
         If StopWhen IsNot Nothing AndAlso StopWhen() Then
             StopWhen = Nothing
             Playing = False
+            ' Mono never ticks a timer again whose Tick threw.
+            Handover()
             Throw New GameStopped()
         End If
-        If Playing AndAlso Not Busy AndAlso Application.OpenForms.Count = 1 Then PlaySouth()
+        If Playing AndAlso Not Busy AndAlso Application.OpenForms.Cast(Of Form)().All(Function(F) TypeOf F Is Table OrElse Not F.Visible) Then PlaySouth()
+    End Sub
+
+    ''' <summary>Checks one of the bid box's choices.</summary>
+    Public Sub Choose(ByVal Name As String)
+        CType(GetType(Table).GetProperty(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(TheTable()), RadioButton).Checked = True
     End Sub
 
     Private Sub PlaySouth()
         Dim T = TheTable()
         If T.BtnNextHand.Visible Then
-            T.BtnNextHand.PerformClick()
-            Return
+            Act(AddressOf T.BtnNextHand.PerformClick, False)
+        ElseIf T.GroupBoxBid.Visible AndAlso Not CarryOn Then
+            Act(Sub()
+                    T.BtnReset.PerformClick()
+                    Choose("RBPass")
+                    T.Button1.PerformClick()
+                End Sub, True)
+        ElseIf Swapping AndAlso T.ButtonContinue.Visible Then
+            Act(Sub()
+                    For Each i In Enumerable.Range(1, 54).OrderByDescending(Function(c) If(Trumps = Suits.NoSuit, c, 0)).ToList()
+                        If SwapNum < 6 AndAlso Cards(i).Position = WH.Phand AndAlso Not Cards(i).NotWanted Then ClickCard(i)
+                    Next
+                    T.ButtonContinue.PerformClick()
+                End Sub, True)
+        ElseIf PlayersTurn AndAlso Not PlayerHasPlayed Then
+            Act(Sub()
+                    Dim Hand = Enumerable.Range(1, 54).Where(Function(c) Cards(c).Position = WH.Phand).ToList()
+                    Dim Follow = Hand.Where(Function(c) WhoStarts <> WH.Phand AndAlso Cards(c).btSuit = StartSuit).ToList()
+                    ClickCard(If(Follow.Any(), Follow(0), Hand(0)))
+                End Sub, True)
         End If
-        Busy = True
+    End Sub
+
+    ' A timer does not tick again while its Tick runs, and a move may run the rest of the game, so
+    ' a new timer takes over first. Hold keeps South from moving again until the move returns.
+    Private Sub Handover()
+        Watch.Stop()
+        Watch = New Timer With {.Interval = 20}
+        Watch.Start()
+    End Sub
+
+    Private Sub Act(ByVal Move As Action, ByVal Hold As Boolean)
+        Handover()
+        Busy = Hold
         Try
-            If T.GroupBoxBid.Visible AndAlso Not CarryOn Then
-                For Each Name In If(BidChoice, {"RBPass"})
-                    CType(GetType(Table).GetProperty(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(T), RadioButton).Checked = True
-                Next
-                T.Button1.PerformClick()
-            ElseIf Swapping AndAlso T.ButtonContinue.Visible Then
-                For Each i In Enumerable.Range(1, 54).OrderByDescending(Function(c) If(Trumps = Suits.NoSuit, c, 0)).ToList()
-                    If SwapNum < 6 AndAlso Cards(i).Position = WH.Phand AndAlso Not Cards(i).NotWanted Then ClickCard(i)
-                Next
-                T.ButtonContinue.PerformClick()
-            ElseIf PlayersTurn AndAlso Not PlayerHasPlayed Then
-                Dim Hand = Enumerable.Range(1, 54).Where(Function(c) Cards(c).Position = WH.Phand).ToList()
-                Dim Follow = Hand.Where(Function(c) WhoStarts <> WH.Phand AndAlso Cards(c).btSuit = StartSuit).ToList()
-                ClickCard(If(Follow.Any(), Follow(0), Hand(0)))
-            End If
+            Move()
         Finally
             Busy = False
         End Try
