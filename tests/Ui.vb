@@ -73,16 +73,6 @@ Friend Module Ui
         Return Parent.Controls.Cast(Of Control)().SelectMany(Function(C) {C}.Concat(Controls(C)))
     End Function
 
-    ''' <summary>Waits, with the window answering, until Done holds.</summary>
-    Public Sub WaitFor(ByVal Done As Func(Of Boolean))
-        Dim Clock = Stopwatch.StartNew()
-        Do Until Done()
-            If Clock.Elapsed.TotalSeconds > 120 Then Throw New TimeoutException()
-            Application.DoEvents()
-            Threading.Thread.Sleep(5)
-        Loop
-    End Sub
-
     ' The four names and the status area as the table first showed them.
     Public StartView As String()
 
