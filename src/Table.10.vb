@@ -97,6 +97,13 @@ Partial Public Class Table
             End If
         End If
 
+        '9. If they Check nothing at all then they have to bid or Pass
+
+        If BtnBid3.Checked = False And BtnBid4.Checked = False And BtnBid5.Checked = False And BtnBid6.Checked = False And BtnBid7.Checked = False And RBPass.Checked = False Then
+            MessageBox.Show(My.Settings.Pname & ". you have not checked all the required buttons. Check more or click Reset and start again.", "Correct number buttons not checked", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            Exit Sub
+        End If
+
         '##################################################################################################################################################################################################################################
         'So, the above way of checking for the correct buttons being checked is laborious but needs to check for every eventuality. 
         'Now if a Players bid is higher than all the others then we need to reflect that by 1 - putting that bid in the Bid(1) array.

@@ -98,7 +98,7 @@ Partial Public Class Table
             ' A suit qualifies only if it is strictly the largest. On a tie, for example
             ' DiamondWest = ClubWest = 210, neither suit's low block fires.
             If DiamondWest > ClubWest And DiamondWest > HeartWest And DiamondWest > SpadeWest Then
-                If DiamondWest > DiamondWestHigh And DiamondWest > HeartWestHigh And DiamondWest > SpadeWestHigh Then
+                If DiamondWest > DiamondWestHigh And DiamondWest > ClubWestHigh And DiamondWest > HeartWestHigh And DiamondWest > SpadeWestHigh Then
 
                     ' Tiers run from the highest down, and a tier whose bid rule fails falls
                     ' through to the next lower one. Tier 200 needs every earlier bid under 6 and
@@ -351,7 +351,7 @@ Partial Public Class Table
 
             'Now check for Hearts 
             If HeartWest > DiamondWest And HeartWest > ClubWest And HeartWest > SpadeWest Then
-                If HeartWest > DiamondWestHigh And HeartWest > ClubWestHigh And HeartWest > SpadeWestHigh Then
+                If HeartWest > DiamondWestHigh And HeartWest > ClubWestHigh And HeartWest > HeartWestHigh And HeartWest > SpadeWestHigh Then
                     If HeartWest >= 200 Then
                         If (Bid(1) < 6 And Bid(2) < 6 And Bid(3) < 6) And (Bid(1) <> 7 And Bid(2) <> 7 And Bid(3) <> 7) Then
                             Low(4) = True

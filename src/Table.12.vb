@@ -54,7 +54,7 @@ Partial Public Class Table
         ' block opens only when its rating is strictly greater than every rating it is compared
         ' with, so a tie such as LignDiam = LignClub = 170 opens neither of those two blocks.
         If LignDiam > LignClub And LignDiam > LignHeart And LignDiam > LignSpade Then
-            If LignDiam > HignDiam And LignDiam > HignHeart And LignDiam > HignSpade Then
+            If LignDiam > HignDiam And LignDiam > HignClub And LignDiam > HignHeart And LignDiam > HignSpade Then
 
                 ' Tiers run from strongest to weakest, and the first tier whose bid limits hold
                 ' wins. Each tier needs every other seat's bid to stay below its own level, so a
@@ -205,7 +205,7 @@ Partial Public Class Table
             End If
         End If
         If LignHeart > LignDiam And LignHeart > LignClub And LignHeart > LignSpade Then
-            If LignHeart > HignDiam And LignHeart > HignClub And LignHeart > HignSpade Then
+            If LignHeart > HignDiam And LignHeart > HignClub And LignHeart > HignHeart And LignHeart > HignSpade Then
 
                 If LignHeart >= 200 Then
                     If Bid(1) < 6 And Bid(2) < 6 And Bid(4) < 6 And Bid(1) <> 7 And Bid(2) <> 7 And Bid(4) <> 7 Then

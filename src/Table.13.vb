@@ -80,7 +80,7 @@ Partial Public Class Table
         ' comparison is strict, so a tie for best score fails the block and falls through to the
         ' next. If no block bids, the dealer rule at the end decides.
         If WDLValue > WCLValue And WDLValue > WHLValue And WDLValue > WSLValue Then ' WHand diamonds
-            If WDLValue > WDHValue And WDLValue > WHHValue And WDLValue > WSHValue Then
+            If WDLValue > WDHValue And WDLValue > WCHValue And WDLValue > WHHValue And WDLValue > WSHValue Then
                 If WDLValue >= 200 Then
                     ' Each tier bids only above every bid in Bid(1), Bid(3) and Bid(4). Here all
                     ' of them must be below 6, and the bid is 6 or 7. A higher bid that blocks
@@ -297,7 +297,7 @@ Partial Public Class Table
 
         ' WHand hearts
         If WHLValue > WDLValue And WHLValue > WCLValue And WHLValue > WSLValue Then
-            If WHLValue > WDHValue And WHLValue > WCHValue And WHLValue > WSHValue Then
+            If WHLValue > WDHValue And WHLValue > WCHValue And WHLValue > WHHValue And WHLValue > WSHValue Then
                 If WHLValue >= 200 Then
                     If Bid(1) < 6 And Bid(3) < 6 And Bid(4) < 6 And Bid(1) <> 7 And Bid(3) <> 7 And Bid(4) <> 7 Then
                         Low(2) = True

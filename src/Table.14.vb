@@ -190,6 +190,7 @@ Partial Public Class Table
         Dim Grad As LinearGradientBrush
         Grad = New LinearGradientBrush(New Point(0, 0), New Point(Me.Width, 5), Color.DarkGoldenrod, Color.BurlyWood)
         G.FillRectangle(Grad, Me.ClientRectangle)
+        Grad.Dispose()
         ' The green area at 155,180, sized 350 by 270, is the table where the middle cards and the
         ' kitty are placed.
         e.Graphics.FillRectangle(Brushes.DarkGreen, 155, 180, 350, 270)

@@ -147,7 +147,7 @@ CardChosen:
                         End If
                     Next
                 End If
-                If VarsAndSetup.StartSuit = VarsAndSetup.ThirdSuit And VarsAndSetup.StartSuit = VarsAndSetup.SecondSuit _
+                If VarsAndSetup.StartSuit = VarsAndSetup.SecondSuit _
                      And VarsAndSetup.StartSuit <> VarsAndSetup.ThirdSuit Then
                     For i = 52 To 1 Step -1
                         If VarsAndSetup.Cards(i).Position = Who Then
@@ -160,7 +160,7 @@ CardChosen:
                         End If
                     Next
                 End If
-                If VarsAndSetup.StartSuit = VarsAndSetup.ThirdSuit And VarsAndSetup.StartSuit <> VarsAndSetup.SecondSuit _
+                If VarsAndSetup.StartSuit <> VarsAndSetup.SecondSuit _
                      And VarsAndSetup.StartSuit <> VarsAndSetup.ThirdSuit Then
                     For i = 52 To 1 Step -1
                         If VarsAndSetup.Cards(i).Position = Who Then

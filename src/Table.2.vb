@@ -457,7 +457,7 @@ Partial Public Class Table
                     End If
 
                 End If
-                If (Cards(52).Position = Who) Then
+                If (TheSuit = Suits.Spades And Cards(52).Position = Who) Then
                     Return 52
                 Else
                     If (Cards(53).Position = Who) Then

@@ -132,6 +132,13 @@ Partial Public Class Table
                 If Cards(StartCard).ValueHigh = ValHigh.Ace Then
                     Card = LowestCardSuit(StartSuit, Who, HighPlay)
                 Else
+                    ' The second card beats the lead, so the first card of the suit above it is played.
+                    For XCard = 1 To 54
+                        If Cards(XCard).Position = Who And Cards(XCard).btSuit = StartSuit And Cards(XCard).ValueHigh > Cards(SecondCard).ValueHigh Then
+                            Card = XCard
+                            GoTo 2 'jump forward
+                        End If
+                    Next XCard
                     Card = LowestCardSuit(StartSuit, Who, HighPlay)
                 End If
             ElseIf SecondSuit = Trumps And StartSuit <> Trumps Then
@@ -269,20 +276,19 @@ Partial Public Class Table
                         GoTo 2 'jump forward
                     End If
                 End If
-                ' Start card is ahead of the third card, so a card above the start card is needed.
-                If StartSuit = ThirdSuit Then
-                    If Cards(StartCard).ValueHigh > Cards(ThirdCard).ValueHigh Then
-                        For XCard = 1 To 54
-                            If Cards(XCard).Position = Who Then
-                                If Cards(XCard).btSuit = StartSuit Then
-                                    If Cards(XCard).ValueHigh > Cards(StartCard).ValueHigh Then
-                                        Card = XCard
-                                        GoTo 2 'jump forward
-                                    End If
+                ' Start card is ahead of the third card, a lower card of the suit or a discard, so a
+                ' card above the start card is needed.
+                If StartSuit <> ThirdSuit Or Cards(StartCard).ValueHigh > Cards(ThirdCard).ValueHigh Then
+                    For XCard = 1 To 54
+                        If Cards(XCard).Position = Who Then
+                            If Cards(XCard).btSuit = StartSuit Then
+                                If Cards(XCard).ValueHigh > Cards(StartCard).ValueHigh Then
+                                    Card = XCard
+                                    GoTo 2 'jump forward
                                 End If
                             End If
-                        Next XCard
-                    End If
+                        End If
+                    Next XCard
                 End If
                 ' Third card is ahead, so a card above the third card is needed.
                 If StartSuit = ThirdSuit Then
@@ -305,7 +311,8 @@ Partial Public Class Table
         Else
             If PartnerFourthWinner(HighPlay) Then
                 Card = GetLowestCardHand(Who, HighPlay, False)
-            ElseIf StartSuit = ThirdSuit Then
+            ElseIf StartSuit = ThirdSuit Or ThirdSuit <> Trumps Then
+                ' The third card followed or was discarded, so any trump takes a side-suit lead.
                 If StartSuit <> Trumps Then
                     If ThirdSuit <> Trumps Then
                         For XCard = 1 To 54

@@ -427,11 +427,11 @@ Exit1:
                 CardToPlay = LowestCardSuit(StartSuit, Who, HighLow.LowPlay)
             Else
 
-                ' This takes the first card by index that is above the start card by ValueLow, not
-                ' the smallest one.
-                For I = 1 To 54  ' beats first - return lowest
+                ' The second card followed and beats the lead. This takes the first card by index
+                ' that is above the second card by ValueLow, not the smallest one.
+                For I = 1 To 54  ' beats second - return lowest
                     If Cards(I).Position = Who And Cards(I).btSuit = StartSuit Then
-                        If Cards(I).ValueLow > Cards(StartCard).ValueLow Then
+                        If Cards(I).ValueLow > Cards(SecondCard).ValueLow Then
                             CardToPlay = I
                             GoTo exit1
                         End If

@@ -6,8 +6,7 @@ Partial Public Class Table
     ''' the lead and the third card. The checks run in priority order, and the first match decides.
     ''' </summary>
     Private Function PartnerFourthWinner(ByVal HighOrLow As HighLow) As Boolean
-        ' Any case not returned below, such as a partner who followed suit while the third seat
-        ' discarded, ends as False.
+        ' Any case not returned below ends as False.
         PartnerFourthWinner = False
         If StartCard = 54 Then
             Return False
@@ -59,6 +58,8 @@ Partial Public Class Table
                 Else
 
                 End If
+                ' The third seat discarded, so a partner who followed only has to top the lead.
+                If StartSuit = SecondSuit And StartSuit <> ThirdSuit And Cards(SecondCard).ValueHigh > Cards(StartCard).ValueHigh Then Return True
             Case HighLow.LowPlay
                 If StartSuit = SecondSuit And StartSuit = ThirdSuit Then
                     ' These are the same rules as the high branch, ranked by ValueLow instead of
@@ -81,6 +82,7 @@ Partial Public Class Table
                 Else
 
                 End If
+                If StartSuit = SecondSuit And StartSuit <> ThirdSuit And Cards(SecondCard).ValueLow > Cards(StartCard).ValueLow Then Return True
 
         End Select
     End Function
@@ -116,7 +118,7 @@ Partial Public Class Table
                 ' The partner lost and the lead beats the third card, so a card must beat the
                 ' lead. The first such card by index is taken, which need not be the lowest one
                 ' that wins.
-                If StartSuit = ThirdSuit And Cards(StartCard).ValueLow > Cards(ThirdCard).ValueLow Then
+                If StartSuit <> ThirdSuit Or Cards(StartCard).ValueLow > Cards(ThirdCard).ValueLow Then
                     For intCntr = 1 To 54
                         If Cards(intCntr).Position = Who Then
                             If Cards(intCntr).btSuit = StartSuit Then
@@ -152,7 +154,7 @@ Partial Public Class Table
             Else
                 ' The second seat cannot have trumped here, or PartnerFourthWinner would have
                 ' returned True. So the first trump found already beats every card played.
-                If StartSuit = ThirdSuit And StartSuit <> Trumps And ThirdSuit <> Trumps Then
+                If StartSuit <> Trumps And ThirdSuit <> Trumps Then
                     For intCntr = 1 To 54
                         If Cards(intCntr).Position = Who Then
                             If Cards(intCntr).btSuit = Trumps Then

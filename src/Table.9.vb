@@ -295,7 +295,7 @@ Partial Public Class Table
 
                     ' Cards marked NotWanted are only returned to the kitty here, after every
                     ' discard pass has finished.
-                    For intloop3 = 1 To 51
+                    For intloop3 = 1 To 54
                         If Cards(intloop3).Position = WH.NotWanted Then Cards(intloop3).Position = WH.Kitty
                     Next
 

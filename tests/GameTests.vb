@@ -63,6 +63,10 @@ Public Class GameTests
                  NoGame()
                  Dim T = TheTable()
                  Bid(2) = 4 : High(2) = True : TempTrumps(2) = Suits.Hearts
+                 T.GroupBoxBid.Visible = True
+                 T.Button1.PerformClick()
+                 Assert.Equal("Correct number buttons not checked", Captions.Last())
+                 Assert.False(CarryOn)
                  Choose("BtnBid3")
                  T.Button1.PerformClick()
                  Assert.Equal("Correct number buttons not checked", Captions.Last())
@@ -101,6 +105,16 @@ Public Class GameTests
                  Run("ActionBidNorth")
                  Assert.Equal(0, Bid(3))
                  Assert.Equal("Casey I Pass.", TheTable().LblNorth.Text)
+
+                 ' Long hearts that rate better High than Low are bid High by every seat.
+                 For Each Seat In {WH.WHand, WH.NHand, WH.EHand}
+                     NoGame()
+                     Give(Seat, Enumerable.Range(8, 7).Select(Function(Rank) C(Suits.Hearts, Rank)).ToArray())
+                     Give(Seat, C(Suits.Diamonds, 2), C(Suits.Diamonds, 5), C(Suits.Clubs, 3), C(Suits.Clubs, 6), C(Suits.Spades, 4))
+                     Run("ActionBid" & {"West", "North", "East"}(Seat - 2))
+                     Assert.True(High(Seat) And Not Low(Seat))
+                     Assert.Equal(Suits.Hearts, TempTrumps(Seat))
+                 Next
              End Sub)
     End Sub
 
@@ -232,6 +246,39 @@ Public Class GameTests
                      Assert.Equal("1", TheTable().LblYourMade.Text)
                      Assert.Equal(Asked, Captions.Count)
                  Next
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ComputerSeatsBeatTheWinningCardOrPlayLow()
+        ' The player leads; West, North and East follow. Each seat holds a card that wins and a
+        ' card that does not, unless its partner already holds the trick.
+        Dim H = Function(Rank As Integer) C(Suits.Hearts, Rank)
+        Dim Plays = {New With {.Trumps = Suits.Spades, .Routine = "PlayFourthCardHigh", .Trick = {H(10), H(3), C(Suits.Clubs, 5)}, .Hand = {H(2), H(13)}, .Played = H(13)},
+                     New With {.Trumps = Suits.Spades, .Routine = "PlayFourthCardHigh", .Trick = {H(10), H(12), C(Suits.Clubs, 5)}, .Hand = {H(2), H(13)}, .Played = H(2)},
+                     New With {.Trumps = Suits.Spades, .Routine = "PlayFourthCardHigh", .Trick = {H(10), H(3), C(Suits.Clubs, 5)}, .Hand = {C(Suits.Spades, 2), C(Suits.Diamonds, 4)}, .Played = C(Suits.Spades, 2)},
+                     New With {.Trumps = Suits.Spades, .Routine = "PlayThirdCardHigh", .Trick = {H(5), H(10), 0}, .Hand = {H(2), H(13)}, .Played = H(13)},
+                     New With {.Trumps = Suits.Spades, .Routine = "PlayFourthCardLow", .Trick = {H(9), H(12), C(Suits.Clubs, 5)}, .Hand = {H(2), H(13)}, .Played = H(2)},
+                     New With {.Trumps = Suits.Spades, .Routine = "PlayFourthCardLow", .Trick = {H(9), H(12), C(Suits.Clubs, 5)}, .Hand = {C(Suits.Spades, 9), C(Suits.Diamonds, 5)}, .Played = C(Suits.Spades, 9)},
+                     New With {.Trumps = Suits.Spades, .Routine = "PlayFourthCardLow", .Trick = {H(9), H(4), C(Suits.Clubs, 5)}, .Hand = {H(2), H(13)}, .Played = H(13)},
+                     New With {.Trumps = Suits.NoSuit, .Routine = "PlayFourthCardLowNT", .Trick = {H(9), H(12), C(Suits.Clubs, 5)}, .Hand = {H(2), H(13)}, .Played = H(2)},
+                     New With {.Trumps = Suits.NoSuit, .Routine = "PlayFourthCardLowNT", .Trick = {H(9), C(Suits.Diamonds, 5), C(Suits.Clubs, 6)}, .Hand = {H(2), H(13)}, .Played = H(2)}}
+        OnUi(Sub()
+                 For Each P In Plays
+                     NoGame()
+                     GameStarted = True
+                     Trumps = P.Trumps
+                     StartCard = P.Trick(0) : SecondCard = P.Trick(1) : ThirdCard = P.Trick(2)
+                     StartSuit = Cards(StartCard).btSuit : SecondSuit = Cards(SecondCard).btSuit : ThirdSuit = Cards(ThirdCard).btSuit
+                     Dim Seat = If(P.Trick(2) = 0, WH.NHand, WH.EHand)
+                     Give(Seat, P.Hand)
+                     Run(P.Routine, Seat)
+                     Assert.Equal(P.Played, If(Seat = WH.NHand, ThirdCard, FourthCard))
+                 Next
+                 ' Low play falls back to a joker, not to the ace of spades, for a suit the seat lacks.
+                 NoGame()
+                 Give(WH.EHand, C(Suits.Spades, 14), 53)
+                 Assert.Equal(53, Run("LowestCardSuit", Suits.Hearts, WH.EHand, HighLow.LowPlay))
              End Sub)
     End Sub
 
