@@ -311,7 +311,7 @@ Partial Public Class Table
         Else
             If PartnerFourthWinner(HighPlay) Then
                 Card = GetLowestCardHand(Who, HighPlay, False)
-            ElseIf StartSuit = ThirdSuit Or ThirdSuit <> Trumps Then
+            ElseIf ThirdSuit <> Trumps Then
                 ' The third card followed or was discarded, so any trump takes a side-suit lead.
                 If StartSuit <> Trumps Then
                     If ThirdSuit <> Trumps Then
