@@ -7,7 +7,7 @@ Imports Bid_Whist.VarsAndSetup.HighLow
 Partial Public Class Table
     Inherits System.Windows.Forms.Form
 
-#Region "Play Card Routines0"
+#Region "Play Card Routines"
     Private Sub CheckBidMade()
         Dim YourTeam As Boolean
         ' Only P and N count as the player's team; a W or E bid winner is scored to the other

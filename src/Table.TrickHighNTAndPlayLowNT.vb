@@ -1,7 +1,7 @@
 Partial Public Class Table
     Inherits System.Windows.Forms.Form
 
-#Region "TRICK PLAY -- LOW NO TRUMP CONTRACT"
+#Region "TRICK PLAY -- NO TRUMP CONTRACT"
 
     ''' <summary>
     ''' Fourth seat in high no-trump. Leaves the trick to the partner (second seat) if it is already
