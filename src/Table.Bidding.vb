@@ -3,7 +3,7 @@ Partial Public Class Table
 
 #Region "Bidding Routines"
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub BtnGo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnGo.Click
 
         'This Procedure does elementary checks on the bid. It makes sure that a bid amount, trump suit and High/Low option are checked. 
 
@@ -551,7 +551,7 @@ Partial Public Class Table
             ActionWhoWinsBid(WH.EHand)
         ElseIf Dealer = WH.Phand Then
             ' DealerBids must be True before ActionBidPlayer runs. Without it the human dealer
-            ' could pick Pass again in Button1_Click.
+            ' could pick Pass again in BtnGo_Click.
             DealerBids = True
             WhoStarts = WH.Phand
             BidWinner = WH.Phand
@@ -720,7 +720,7 @@ Partial Public Class Table
         ' AnnouncePass.
         DelayMs = 1500
 
-        ' North's bid, High/Low flag and suit go into slot 3, the slot Button1_Click compares
+        ' North's bid, High/Low flag and suit go into slot 3, the slot BtnGo_Click compares
         ' against. The opposite High or Low flag is not cleared here, and a HiLow that is neither
         ' value sets no flag and no label text.
         Bid(3) = BidNum
@@ -767,7 +767,7 @@ Partial Public Class Table
         End If
         BidWinner = WH.EHand
         ' TempTrumps(4) records East's chosen suit with the bid. NoSuit would mean no trump, as in
-        ' Button1_Click.
+        ' BtnGo_Click.
         TempTrumps(4) = TheTrump
         PlayBeepSound()
         PauseIt()

@@ -123,7 +123,6 @@ Partial Public Class Table
         Dim ClubsTotal As Integer = 0
         Dim HeartsTotal As Integer = 0
         Dim SpadesTotal As Integer = 0
-        Dim CardValue As Integer
         Dim c As Integer
 
         GetSuitWithHighestValueHigh = Suits.NoSuit
@@ -283,7 +282,6 @@ Partial Public Class Table
     End Function
     Private Function BeatStartCard(Who As WH, HiLo As HighLow) As Boolean
         Dim c As Integer
-        Dim x As Integer
         BeatStartCard = False
         ' A big joker lead can never be beaten. A small joker lead cannot be beaten once card 54
         ' has been played.

@@ -114,29 +114,25 @@ Partial Public Class Table
     Private Sub YourNameToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles YourNameToolStripMenuItem.Click
         ' On Cancel, InputBox returns an empty string, and that empty string is saved as the name.
         ' The same holds for the three seat-name handlers below.
-        Dim MYNAME As String = InputBox("Please enter your name here", "Your Name")
-        My.Settings.Pname = MYNAME
+        My.Settings.Pname = InputBox("Please enter your name here", "Your Name")
         My.Settings.Save()
         LblPlayer.Text = My.Settings.Pname
     End Sub
 
     Private Sub WestNameToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WestNameToolStripMenuItem.Click
-        Dim WestNAME As String = InputBox("Please enter West name here", "West Name")
-        My.Settings.Wname = WestNAME
+        My.Settings.Wname = InputBox("Please enter West name here", "West Name")
         My.Settings.Save()
         LblWest.Text = My.Settings.Wname
     End Sub
 
     Private Sub NorthNameToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NorthNameToolStripMenuItem.Click
-        Dim NORTHNAME As String = InputBox("Please enter North name here", "North Name")
-        My.Settings.Nname = NORTHNAME
+        My.Settings.Nname = InputBox("Please enter North name here", "North Name")
         My.Settings.Save()
         LblNorth.Text = My.Settings.Nname
     End Sub
 
     Private Sub EastNameToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EastNameToolStripMenuItem.Click
-        Dim EastNAME As String = InputBox("Please enter East name here", "East Name")
-        My.Settings.Ename = EastNAME
+        My.Settings.Ename = InputBox("Please enter East name here", "East Name")
         My.Settings.Save()
         LblEast.Text = My.Settings.Ename
     End Sub

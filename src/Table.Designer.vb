@@ -57,7 +57,7 @@ Partial Class Table
         Me.lblYourBid = New System.Windows.Forms.Label()
         Me.BtnLow = New System.Windows.Forms.RadioButton()
         Me.BtnHigh = New System.Windows.Forms.RadioButton()
-        Me.Button1 = New System.Windows.Forms.Button()
+        Me.BtnGo = New System.Windows.Forms.Button()
         Me.BtnReset = New System.Windows.Forms.Button()
         Me.RBPass = New System.Windows.Forms.RadioButton()
         Me.RBSpades = New System.Windows.Forms.RadioButton()
@@ -368,18 +368,18 @@ Partial Class Table
         Me.ToolTip1.SetToolTip(Me.BtnHigh, "Play UpTown")
         Me.BtnHigh.UseVisualStyleBackColor = True
         '
-        'Button1
+        'BtnGo
         '
-        Me.Button1.BackColor = System.Drawing.Color.Black
-        Me.Button1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button1.Location = New System.Drawing.Point(208, 245)
-        Me.Button1.Margin = New System.Windows.Forms.Padding(4, 3, 4, 3)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(58, 31)
-        Me.Button1.TabIndex = 10
-        Me.Button1.Text = " &Go"
-        Me.ToolTip1.SetToolTip(Me.Button1, "You have finished click here")
-        Me.Button1.UseVisualStyleBackColor = False
+        Me.BtnGo.BackColor = System.Drawing.Color.Black
+        Me.BtnGo.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.BtnGo.Location = New System.Drawing.Point(208, 245)
+        Me.BtnGo.Margin = New System.Windows.Forms.Padding(4, 3, 4, 3)
+        Me.BtnGo.Name = "BtnGo"
+        Me.BtnGo.Size = New System.Drawing.Size(58, 31)
+        Me.BtnGo.TabIndex = 10
+        Me.BtnGo.Text = " &Go"
+        Me.ToolTip1.SetToolTip(Me.BtnGo, "You have finished click here")
+        Me.BtnGo.UseVisualStyleBackColor = False
         '
         'BtnReset
         '
@@ -682,7 +682,7 @@ Partial Class Table
         '
         Me.GroupBoxBid.BackColor = System.Drawing.Color.Black
         Me.GroupBoxBid.Controls.Add(Me.GroupBoxHighLow)
-        Me.GroupBoxBid.Controls.Add(Me.Button1)
+        Me.GroupBoxBid.Controls.Add(Me.BtnGo)
         Me.GroupBoxBid.Controls.Add(Me.BtnReset)
         Me.GroupBoxBid.Controls.Add(Me.RBPass)
         Me.GroupBoxBid.Controls.Add(Me.GroupBoxSuit)
@@ -987,7 +987,7 @@ Partial Class Table
     Friend WithEvents GroupBoxHighLow As System.Windows.Forms.GroupBox
     Friend WithEvents BtnLow As System.Windows.Forms.RadioButton
     Friend WithEvents BtnHigh As System.Windows.Forms.RadioButton
-    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents BtnGo As System.Windows.Forms.Button
     Friend WithEvents BtnReset As System.Windows.Forms.Button
     Friend WithEvents RBPass As System.Windows.Forms.RadioButton
     Friend WithEvents GroupBoxSuit As System.Windows.Forms.GroupBox

@@ -224,9 +224,8 @@ Partial Public Class Table
         Dim intloop5 As Integer
         Dim intloop6 As Integer
         Dim intloop7 As Integer
-        Dim iwon As WH = WhichPlayer
 
-        Select Case iwon
+        Select Case WhichPlayer
             Case WH.Phand
                 ' routine puts player hand back to allow alterations
 

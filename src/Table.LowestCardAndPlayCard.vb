@@ -9,7 +9,7 @@ Partial Public Class Table
     Private Function GetLowestCardHand(ByVal Who As VarsAndSetup.WH, ByVal HiLo As HighLow, ByVal NoTrumps As Boolean) As Integer
         GetLowestCardHand = -1
         Dim l As Integer
-        Dim c5 As Integer = -1
+        Dim LowestCard As Integer = -1
         ' Each pass scans the whole deck for one rank, and Exit Select on the first hit skips
         ' every stronger rank after it. Reordering the passes changes which card counts as lowest.
         Select Case HiLo
@@ -21,7 +21,7 @@ Partial Public Class Table
                     If Cards(l).btSuit <> Trumps Then
                         If Cards(l).Position = Who Then
                             If Cards(l).ValueHigh = ValHigh.Two Then
-                                c5 = l
+                                LowestCard = l
                                 Exit Select
                             End If
                         End If
@@ -31,7 +31,7 @@ Partial Public Class Table
                     If Cards(l).btSuit <> Trumps Then
                         If Cards(l).Position = Who Then
                             If Cards(l).ValueHigh = ValHigh.Three Then
-                                c5 = l
+                                LowestCard = l
                                 Exit Select
                             End If
                         End If
@@ -41,7 +41,7 @@ Partial Public Class Table
                     If Cards(l).btSuit <> Trumps Then
                         If Cards(l).Position = Who Then
                             If Cards(l).ValueHigh = ValHigh.Four Then
-                                c5 = l
+                                LowestCard = l
                                 Exit Select
                             End If
                         End If
@@ -51,7 +51,7 @@ Partial Public Class Table
                     If Cards(l).btSuit <> Trumps Then
                         If Cards(l).Position = Who Then
                             If Cards(l).ValueHigh = ValHigh.Five Then
-                                c5 = l
+                                LowestCard = l
                                 Exit Select
                             End If
                         End If
@@ -61,7 +61,7 @@ Partial Public Class Table
                     If Cards(l).btSuit <> Trumps Then
                         If Cards(l).Position = Who Then
                             If Cards(l).ValueHigh = ValHigh.Six Then
-                                c5 = l
+                                LowestCard = l
                                 Exit Select
                             End If
                         End If
@@ -71,7 +71,7 @@ Partial Public Class Table
                     If Cards(l).btSuit <> Trumps Then
                         If Cards(l).Position = Who Then
                             If Cards(l).ValueHigh = ValHigh.Seven Then
-                                c5 = l
+                                LowestCard = l
                                 Exit Select
                             End If
                         End If
@@ -81,7 +81,7 @@ Partial Public Class Table
                     If Cards(l).btSuit <> Trumps Then
                         If Cards(l).Position = Who Then
                             If Cards(l).ValueHigh = ValHigh.Eight Then
-                                c5 = l
+                                LowestCard = l
                                 Exit Select
                             End If
                         End If
@@ -91,7 +91,7 @@ Partial Public Class Table
                     If Cards(l).btSuit <> Trumps Then
                         If Cards(l).Position = Who Then
                             If Cards(l).ValueHigh = ValHigh.Nine Then
-                                c5 = l
+                                LowestCard = l
                                 Exit Select
                             End If
                         End If
@@ -101,7 +101,7 @@ Partial Public Class Table
                     If Cards(l).btSuit <> Trumps Then
                         If Cards(l).Position = Who Then
                             If Cards(l).ValueHigh = ValHigh.Ten Then
-                                c5 = l
+                                LowestCard = l
                                 Exit Select
                             End If
                         End If
@@ -111,7 +111,7 @@ Partial Public Class Table
                     If Cards(l).btSuit <> Trumps Then
                         If Cards(l).Position = Who Then
                             If Cards(l).ValueHigh = ValHigh.Jack Then
-                                c5 = l
+                                LowestCard = l
                                 Exit Select
                             End If
                         End If
@@ -121,7 +121,7 @@ Partial Public Class Table
                     If Cards(l).btSuit <> Trumps Then
                         If Cards(l).Position = Who Then
                             If Cards(l).ValueHigh = ValHigh.Queen Then
-                                c5 = l
+                                LowestCard = l
                                 Exit Select
                             End If
                         End If
@@ -131,7 +131,7 @@ Partial Public Class Table
                     If Cards(l).btSuit <> Trumps Then
                         If Cards(l).Position = Who Then
                             If Cards(l).ValueHigh = ValHigh.King Then
-                                c5 = l
+                                LowestCard = l
                                 Exit Select
                             End If
                         End If
@@ -141,7 +141,7 @@ Partial Public Class Table
                     If Cards(l).btSuit <> Trumps Then
                         If Cards(l).Position = Who Then
                             If Cards(l).ValueHigh = ValHigh.Ace Then
-                                c5 = l
+                                LowestCard = l
                                 ' Exit For has the same effect as Exit Select here, since this is
                                 ' the last pass.
                                 Exit For
@@ -157,7 +157,7 @@ Partial Public Class Table
                             ' In Low ranking the King is tried first and the Ace last, so the King
                             ' is treated as the weakest card.
                             If Cards(l).ValueLow = ValLow.King Then
-                                c5 = l
+                                LowestCard = l
                                 Exit Select
                             End If
                         End If
@@ -167,7 +167,7 @@ Partial Public Class Table
                     If Cards(l).btSuit <> Trumps Then
                         If Cards(l).Position = Who Then
                             If Cards(l).ValueLow = ValLow.Queen Then
-                                c5 = l
+                                LowestCard = l
                                 Exit Select
                             End If
                         End If
@@ -177,7 +177,7 @@ Partial Public Class Table
                     If Cards(l).btSuit <> Trumps Then
                         If Cards(l).Position = Who Then
                             If Cards(l).ValueLow = ValLow.Jack Then
-                                c5 = l
+                                LowestCard = l
                                 Exit Select
                             End If
                         End If
@@ -187,7 +187,7 @@ Partial Public Class Table
                     If Cards(l).btSuit <> Trumps Then
                         If Cards(l).Position = Who Then
                             If Cards(l).ValueLow = ValLow.Ten Then
-                                c5 = l
+                                LowestCard = l
                                 Exit Select
                             End If
                         End If
@@ -197,7 +197,7 @@ Partial Public Class Table
                     If Cards(l).btSuit <> Trumps Then
                         If Cards(l).Position = Who Then
                             If Cards(l).ValueLow = ValLow.Nine Then
-                                c5 = l
+                                LowestCard = l
                                 Exit Select
                             End If
                         End If
@@ -207,7 +207,7 @@ Partial Public Class Table
                     If Cards(l).btSuit <> Trumps Then
                         If Cards(l).Position = Who Then
                             If Cards(l).ValueLow = ValLow.Eight Then
-                                c5 = l
+                                LowestCard = l
                                 Exit Select
                             End If
                         End If
@@ -217,7 +217,7 @@ Partial Public Class Table
                     If Cards(l).btSuit <> Trumps Then
                         If Cards(l).Position = Who Then
                             If Cards(l).ValueLow = ValLow.Seven Then
-                                c5 = l
+                                LowestCard = l
                                 Exit Select
                             End If
                         End If
@@ -227,7 +227,7 @@ Partial Public Class Table
                     If Cards(l).btSuit <> Trumps Then
                         If Cards(l).Position = Who Then
                             If Cards(l).ValueLow = ValLow.Six Then
-                                c5 = l
+                                LowestCard = l
                                 Exit Select
                             End If
                         End If
@@ -237,7 +237,7 @@ Partial Public Class Table
                     If Cards(l).btSuit <> Trumps Then
                         If Cards(l).Position = Who Then
                             If Cards(l).ValueLow = ValLow.Five Then
-                                c5 = l
+                                LowestCard = l
                                 Exit Select
                             End If
                         End If
@@ -247,7 +247,7 @@ Partial Public Class Table
                     If Cards(l).btSuit <> Trumps Then
                         If Cards(l).Position = Who Then
                             If Cards(l).ValueLow = ValLow.Four Then
-                                c5 = l
+                                LowestCard = l
                                 Exit Select
                             End If
                         End If
@@ -257,7 +257,7 @@ Partial Public Class Table
                     If Cards(l).btSuit <> Trumps Then
                         If Cards(l).Position = Who Then
                             If Cards(l).ValueLow = ValLow.Three Then
-                                c5 = l
+                                LowestCard = l
                                 Exit Select
                             End If
                         End If
@@ -267,7 +267,7 @@ Partial Public Class Table
                     If Cards(l).btSuit <> Trumps Then
                         If Cards(l).Position = Who Then
                             If Cards(l).ValueLow = ValLow.Two Then
-                                c5 = l
+                                LowestCard = l
                                 Exit Select
                             End If
                         End If
@@ -277,7 +277,7 @@ Partial Public Class Table
                     If Cards(l).btSuit <> Trumps Then
                         If Cards(l).Position = Who Then
                             If Cards(l).ValueLow = ValLow.Ace Then
-                                c5 = l
+                                LowestCard = l
                                 Exit For
                             End If
                         End If
@@ -286,7 +286,7 @@ Partial Public Class Table
         End Select
         ' This is reached when every card Who holds is a trump, or Who holds nothing. The fallback
         ' also covers indices 53 and 54 and may return a trump.
-        If c5 = -1 Then
+        If LowestCard = -1 Then
             Select Case HiLo
                 Case VarsAndSetup.HighLow.High
                     ' There is no rank check here: High takes the first held card by index, Low
@@ -306,10 +306,10 @@ Partial Public Class Table
                     Next l
             End Select
         End If
-        ' A fallback hit has already left the function, so c5 is -1 here only when Who holds no
-        ' card at all.
-        If c5 >= 1 Then
-            GetLowestCardHand = c5
+        ' A fallback hit has already left the function, so LowestCard is -1 here only when Who holds
+        ' no card at all.
+        If LowestCard >= 1 Then
+            GetLowestCardHand = LowestCard
         Else
             ' After the message the function returns -1, which is not a valid card index.
             MsgBox(" failed to find the lowest card in hand for " & Who)

@@ -186,10 +186,9 @@ Partial Public Class Table
     End Sub
 
     Protected Overrides Sub OnPaint(ByVal e As System.Windows.Forms.PaintEventArgs)
-        Dim G As Graphics = e.Graphics
         Dim Grad As LinearGradientBrush
         Grad = New LinearGradientBrush(New Point(0, 0), New Point(Me.Width, 5), Color.DarkGoldenrod, Color.BurlyWood)
-        G.FillRectangle(Grad, Me.ClientRectangle)
+        e.Graphics.FillRectangle(Grad, Me.ClientRectangle)
         Grad.Dispose()
         ' The green area at 155,180, sized 350 by 270, is the table where the middle cards and the
         ' kitty are placed.
@@ -521,7 +520,7 @@ Again:
     Private Sub PlacePackDeal()
         ' Places cards onto table to Deal
         Dim newX As Double = 330.1, newY As Double = 350.1
-        Dim Ystep As Double = 0.75
+        Dim XStep As Double = 0.75
         For CardNum As Integer = 1 To 54
             If Cards(CardNum).Position = WH.InStock Then
                 CDs(CardNum).Image = My.Resources.CardBack
@@ -531,7 +530,7 @@ Again:
                 ' about 3 pixels for every 4 cards, for example X 330, 331, 332, 332.
                 CDs(CardNum).Location = New Point(newX, newY)
                 CDs(CardNum).Left = newX
-                newX = newX + Ystep         ' offset X and Y coords
+                newX = newX + XStep         ' offset X and Y coords
                 newY = newY - 0.75          ' to show card stack
                 CDs(CardNum).BringToFront()
             End If

@@ -8,7 +8,6 @@ Partial Public Class Table
     Private Sub PlayFirstCardHigh(ByVal Who As WH)
         Dim CardToPlay As Integer = -1
         Dim I, J, K, L, M As Integer
-        Dim BS As Suits
         ' Card 54 is led whenever held. Card 53 is led only once 54 is marked played, so neither
         ' is led while a higher one is still out.
         If Cards(54).Position = Who Then
@@ -397,7 +396,7 @@ Exit1:
     ''' Chooses the third card under low play. Here 0, not -1, means no card has been chosen yet.
     ''' </summary>
     Private Sub PlayThirdCardLow(ByVal Who As WH)
-        Dim I, J, K, L, CardToPlay As Integer
+        Dim I, J, K, CardToPlay As Integer
         CardToPlay = 0
         If HasStartSuit(Who) Then
             ' The hand plays the lowest card of the lead suit instead of spending a higher one

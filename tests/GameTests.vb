@@ -64,23 +64,23 @@ Public Class GameTests
                  Dim T = TheTable()
                  Bid(2) = 4 : High(2) = True : TempTrumps(2) = Suits.Hearts
                  T.GroupBoxBid.Visible = True
-                 T.Button1.PerformClick()
+                 T.BtnGo.PerformClick()
                  Assert.Equal("Correct number buttons not checked", Captions.Last())
                  Assert.False(CarryOn)
                  Choose("BtnBid3")
-                 T.Button1.PerformClick()
+                 T.BtnGo.PerformClick()
                  Assert.Equal("Correct number buttons not checked", Captions.Last())
                  T.BtnReset.PerformClick()
                  For Each Name In {"BtnBid4", "BtnHigh", "RBSpades"}
                      Choose(Name)
                  Next
-                 T.Button1.PerformClick()
+                 T.BtnGo.PerformClick()
                  Assert.Equal("Pass or Higher bid needed.", Captions.Last())
                  Assert.Equal({0, 4}, {Bid(1), Bid(2)})
                  Assert.False(CarryOn)
                  T.BtnReset.PerformClick()
                  Choose("RBPass")
-                 T.Button1.PerformClick()
+                 T.BtnGo.PerformClick()
                  Assert.True(Pass(1) And CarryOn)
                  Assert.True(High(2))
              End Sub)

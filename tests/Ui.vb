@@ -181,7 +181,7 @@ Friend Module Ui
             Act(Sub()
                     T.BtnReset.PerformClick()
                     Choose("RBPass")
-                    T.Button1.PerformClick()
+                    T.BtnGo.PerformClick()
                 End Sub, True)
         ElseIf Swapping AndAlso T.ButtonContinue.Visible Then
             Act(Sub()
