@@ -582,7 +582,7 @@ Partial Public Class Table
             ' Only reached when no suit block announced. If DealerBids is set and East is the
             ' dealer, East must bid instead of passing.
             If DealerBids = True And Dealer = WH.EHand Then
-                For TSuit = Suits.Diamonds To CType(4, Suits)
+                For TSuit = Suits.Diamonds To Suits.Spades
                     NewSuit = GetSuitWithHighestValueHigh(WH.EHand)
                 Next
 

@@ -447,7 +447,7 @@ Partial Public Class Table
                 End If
             Next
         End If
-        If CardPicked = -1 Then MsgBox(" Something wrong regarding second card " & CInt(Who) & " did not find one to play")
+        If CardPicked = -1 Then MsgBox(" Something wrong regarding second card " & Who & " did not find one to play")
 
         ' SecondCard and SecondSuit feed PartnerWinningThirdHighNT and PartnerWinningFourthHighNT.
         SecondCard = CardPicked

@@ -266,7 +266,7 @@ Partial Public Class Table
                             ' With a high bid, non-trump cards whose ValueHigh is below 8 are
                             ' discarded. Because n carries across every pass, no more than six
                             ' cards leave the hand in total.
-                            If Cards(intloop2).ValueHigh < 8 And Cards(intloop2).btSuit <> Trumps Then
+                            If Cards(intloop2).ValueHigh < ValHigh.Eight And Cards(intloop2).btSuit <> Trumps Then
                                 Cards(intloop2).Position = WH.NotWanted
                                 n = n + 1
                                 If n = 6 Then Exit For

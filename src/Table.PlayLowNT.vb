@@ -41,7 +41,7 @@ Partial Public Class Table
                     If VarsAndSetup.Cards(i).Position = Who And VarsAndSetup.SecondSuit = VarsAndSetup.StartSuit Then
                         ' The scan runs up from index 1, so it takes the first qualifying card by
                         ' index, not the card closest above the second card.
-                        If (VarsAndSetup.Cards(i).btSuit = VarsAndSetup.StartSuit) And (CInt(VarsAndSetup.Cards(i).ValueLowNT) > CInt(VarsAndSetup.Cards(VarsAndSetup.SecondCard).ValueLowNT)) Then
+                        If (VarsAndSetup.Cards(i).btSuit = VarsAndSetup.StartSuit) And (VarsAndSetup.Cards(i).ValueLowNT > VarsAndSetup.Cards(VarsAndSetup.SecondCard).ValueLowNT) Then
                             CardNum = i
                             GoTo CardChosen
                         End If
@@ -64,7 +64,7 @@ CardChosen:
             Next
         End If
         If CardNum = -1 Then
-            MsgBox(" Something wrong regarding second card " & CInt(Who) & " did not find one to play", MsgBoxStyle.OkOnly)
+            MsgBox(" Something wrong regarding second card " & Who & " did not find one to play", MsgBoxStyle.OkOnly)
         End If
         VarsAndSetup.ThirdCard = CardNum
         VarsAndSetup.ThirdSuit = VarsAndSetup.Cards(VarsAndSetup.ThirdCard).btSuit
@@ -82,22 +82,22 @@ CardChosen:
             PartnerWinningFourthLowNT = False
         Else
             If VarsAndSetup.StartSuit = VarsAndSetup.SecondSuit And VarsAndSetup.StartSuit = VarsAndSetup.ThirdSuit Then
-                If CInt(VarsAndSetup.Cards(VarsAndSetup.SecondCard).ValueLowNT) < CInt(VarsAndSetup.Cards(VarsAndSetup.StartCard).ValueLowNT) Or
-                 CInt(VarsAndSetup.Cards(VarsAndSetup.SecondCard).ValueLowNT) < CInt(VarsAndSetup.Cards(VarsAndSetup.ThirdCard).ValueLowNT) Then
+                If VarsAndSetup.Cards(VarsAndSetup.SecondCard).ValueLowNT < VarsAndSetup.Cards(VarsAndSetup.StartCard).ValueLowNT Or
+                 VarsAndSetup.Cards(VarsAndSetup.SecondCard).ValueLowNT < VarsAndSetup.Cards(VarsAndSetup.ThirdCard).ValueLowNT Then
                     PartnerWinningFourthLowNT = False
                     Exit Function
                 End If
             End If
             If VarsAndSetup.SecondSuit = VarsAndSetup.StartSuit And VarsAndSetup.ThirdSuit = VarsAndSetup.StartSuit Then
-                If CInt(VarsAndSetup.Cards(VarsAndSetup.SecondCard).ValueLowNT) > CInt(VarsAndSetup.Cards(VarsAndSetup.StartCard).ValueLowNT) And
-                 CInt(VarsAndSetup.Cards(VarsAndSetup.SecondCard).ValueLowNT) > CInt(VarsAndSetup.Cards(VarsAndSetup.ThirdCard).ValueLowNT) Then
+                If VarsAndSetup.Cards(VarsAndSetup.SecondCard).ValueLowNT > VarsAndSetup.Cards(VarsAndSetup.StartCard).ValueLowNT And
+                 VarsAndSetup.Cards(VarsAndSetup.SecondCard).ValueLowNT > VarsAndSetup.Cards(VarsAndSetup.ThirdCard).ValueLowNT Then
                     PartnerWinningFourthLowNT = True
                     Exit Function
                 End If
             End If
             ' When the third card is off suit, only the leader's card has to be beaten.
             If VarsAndSetup.SecondSuit = VarsAndSetup.StartSuit And VarsAndSetup.ThirdSuit <> VarsAndSetup.StartSuit Then
-                If CInt(VarsAndSetup.Cards(VarsAndSetup.SecondCard).ValueLowNT) > CInt(VarsAndSetup.Cards(VarsAndSetup.StartCard).ValueLowNT) Then
+                If VarsAndSetup.Cards(VarsAndSetup.SecondCard).ValueLowNT > VarsAndSetup.Cards(VarsAndSetup.StartCard).ValueLowNT Then
                     PartnerWinningFourthLowNT = True
                 End If
             End If
@@ -122,9 +122,9 @@ CardChosen:
                     For i = 52 To 1 Step -1
                         If VarsAndSetup.Cards(i).Position = Who Then
                             If (VarsAndSetup.Cards(i).btSuit = VarsAndSetup.StartSuit) _
-                            And CInt(VarsAndSetup.Cards(i).ValueLowNT) > CInt(VarsAndSetup.Cards(VarsAndSetup.StartCard).ValueLowNT) _
-                            And CInt(VarsAndSetup.Cards(i).ValueLowNT) > CInt(VarsAndSetup.Cards(VarsAndSetup.ThirdCard).ValueLowNT) _
-                            And CInt(VarsAndSetup.Cards(i).ValueLowNT) > CInt(VarsAndSetup.Cards(VarsAndSetup.SecondCard).ValueLowNT) Then
+                            And VarsAndSetup.Cards(i).ValueLowNT > VarsAndSetup.Cards(VarsAndSetup.StartCard).ValueLowNT _
+                            And VarsAndSetup.Cards(i).ValueLowNT > VarsAndSetup.Cards(VarsAndSetup.ThirdCard).ValueLowNT _
+                            And VarsAndSetup.Cards(i).ValueLowNT > VarsAndSetup.Cards(VarsAndSetup.SecondCard).ValueLowNT Then
                                 CardNum = i
                                 GoTo CardChosen
                             End If
@@ -139,8 +139,8 @@ CardChosen:
                     For i = 52 To 1 Step -1
                         If VarsAndSetup.Cards(i).Position = Who Then
                             If VarsAndSetup.Cards(i).btSuit = VarsAndSetup.StartSuit _
-                            And CInt(VarsAndSetup.Cards(i).ValueLowNT) > CInt(VarsAndSetup.Cards(VarsAndSetup.StartCard).ValueLowNT) _
-                            And CInt(VarsAndSetup.Cards(i).ValueLowNT) > CInt(VarsAndSetup.Cards(VarsAndSetup.ThirdCard).ValueLowNT) Then
+                            And VarsAndSetup.Cards(i).ValueLowNT > VarsAndSetup.Cards(VarsAndSetup.StartCard).ValueLowNT _
+                            And VarsAndSetup.Cards(i).ValueLowNT > VarsAndSetup.Cards(VarsAndSetup.ThirdCard).ValueLowNT Then
                                 CardNum = i
                                 GoTo CardChosen
                             End If
@@ -152,8 +152,8 @@ CardChosen:
                     For i = 52 To 1 Step -1
                         If VarsAndSetup.Cards(i).Position = Who Then
                             If VarsAndSetup.Cards(i).btSuit = VarsAndSetup.StartSuit _
-                                And CInt(VarsAndSetup.Cards(i).ValueLowNT) > CInt(VarsAndSetup.Cards(VarsAndSetup.StartCard).ValueLowNT) _
-                                And CInt(VarsAndSetup.Cards(i).ValueLowNT) > CInt(VarsAndSetup.Cards(VarsAndSetup.SecondCard).ValueLowNT) Then
+                                And VarsAndSetup.Cards(i).ValueLowNT > VarsAndSetup.Cards(VarsAndSetup.StartCard).ValueLowNT _
+                                And VarsAndSetup.Cards(i).ValueLowNT > VarsAndSetup.Cards(VarsAndSetup.SecondCard).ValueLowNT Then
                                 CardNum = i
                                 GoTo CardChosen
                             End If
@@ -165,7 +165,7 @@ CardChosen:
                     For i = 52 To 1 Step -1
                         If VarsAndSetup.Cards(i).Position = Who Then
                             If VarsAndSetup.Cards(i).btSuit = VarsAndSetup.StartSuit Then
-                                If CInt(VarsAndSetup.Cards(i).ValueLowNT) > CInt(VarsAndSetup.Cards(VarsAndSetup.StartCard).ValueLowNT) Then
+                                If VarsAndSetup.Cards(i).ValueLowNT > VarsAndSetup.Cards(VarsAndSetup.StartCard).ValueLowNT Then
                                     CardNum = i
                                     GoTo CardChosen
                                 End If
@@ -192,7 +192,7 @@ CardChosen:
         End If
 
         If CardNum = -1 Then
-            MsgBox(" Something wrong regarding fourth card " & CInt(Who) & " did not find one to play", MsgBoxStyle.OkOnly)
+            MsgBox(" Something wrong regarding fourth card " & Who & " did not find one to play", MsgBoxStyle.OkOnly)
         End If
         VarsAndSetup.FourthCard = CardNum
         VarsAndSetup.FourthSuit = VarsAndSetup.Cards(VarsAndSetup.FourthCard).btSuit
@@ -307,7 +307,7 @@ CardChosen:
             Next
         End If
         If VarsAndSetup.StartCard = -1 Then
-            MsgBox(" Something wrong regarding first card " & CInt(Who) & " did not find one to play", MsgBoxStyle.OkOnly)
+            MsgBox(" Something wrong regarding first card " & Who & " did not find one to play", MsgBoxStyle.OkOnly)
         End If
         ' StartSuit is taken from the chosen card. Seats two to four test their suits against it.
         VarsAndSetup.StartCard = CardNum
@@ -325,7 +325,7 @@ CardChosen:
         Select Case WhoLeading
             Case VarsAndSetup.WH.Phand
                 VarsAndSetup.PlayersTurn = True
-                VarsAndSetup.UpdateStatus(CStr(My.Settings.Pname) + " please click on the card you wish to play.", 1)
+                VarsAndSetup.UpdateStatus(My.Settings.Pname + " please click on the card you wish to play.", 1)
                 ' This is a busy wait. DoEvents keeps the form processing messages so the person's
                 ' click can be handled. The loop ends only when PlayerHasPlayed turns true, and
                 ' there is no timeout.
@@ -355,7 +355,7 @@ CardChosen:
                 ' Here the person's seat slot is set before the wait, whereas in the Phand case
                 ' PlayingFirst is set only after the wait.
                 VarsAndSetup.PlayingFourth = VarsAndSetup.WH.Phand
-                VarsAndSetup.UpdateStatus(CStr(My.Settings.Pname) + " please click card you wish to play.", 1)
+                VarsAndSetup.UpdateStatus(My.Settings.Pname + " please click card you wish to play.", 1)
                 While Not VarsAndSetup.PlayerHasPlayed
                     System.Windows.Forms.Application.DoEvents()
                 End While
@@ -368,7 +368,7 @@ CardChosen:
                 VarsAndSetup.PlayingSecond = VarsAndSetup.WH.EHand
                 VarsAndSetup.PlayersTurn = True
                 VarsAndSetup.PlayingThird = VarsAndSetup.WH.Phand
-                VarsAndSetup.UpdateStatus(CStr(My.Settings.Pname) + " please click card you wish to play.", 1)
+                VarsAndSetup.UpdateStatus(My.Settings.Pname + " please click card you wish to play.", 1)
                 While Not VarsAndSetup.PlayerHasPlayed
                     System.Windows.Forms.Application.DoEvents()
                 End While
@@ -381,7 +381,7 @@ CardChosen:
                 VarsAndSetup.PlayingFirst = VarsAndSetup.WH.EHand
                 VarsAndSetup.PlayersTurn = True
                 VarsAndSetup.PlayingSecond = VarsAndSetup.WH.Phand
-                VarsAndSetup.UpdateStatus(CStr(My.Settings.Pname) + " please click card you wish to play.", 1)
+                VarsAndSetup.UpdateStatus(My.Settings.Pname + " please click card you wish to play.", 1)
                 While Not VarsAndSetup.PlayerHasPlayed
                     System.Windows.Forms.Application.DoEvents()
                 End While
@@ -398,24 +398,24 @@ CardChosen:
             VarsAndSetup.TricksP += 1
             VarsAndSetup.TricksTeamP += 1
             LblYourMade.Text = CStr(VarsAndSetup.TricksTeamP)
-            LblPlayer.Text = CStr(My.Settings.Pname) + " Tricks " + CStr(VarsAndSetup.TricksP)
+            LblPlayer.Text = My.Settings.Pname + " Tricks " + CStr(VarsAndSetup.TricksP)
         ElseIf VarsAndSetup.TrickWinner = VarsAndSetup.WH.WHand Then
             VarsAndSetup.TricksW += 1
             VarsAndSetup.TrickTeamsW += 1
             LblTheirMade.Text = CStr(VarsAndSetup.TrickTeamsW)
-            LblWest.Text = CStr(My.Settings.Wname) & " Tricks " & VarsAndSetup.TricksW
+            LblWest.Text = My.Settings.Wname & " Tricks " & VarsAndSetup.TricksW
         ElseIf VarsAndSetup.TrickWinner = VarsAndSetup.WH.NHand Then
             VarsAndSetup.TricksN += 1
             ' North's tricks count toward the person's team total.
             VarsAndSetup.TricksTeamP += 1
             LblYourMade.Text = CStr(VarsAndSetup.TricksTeamP)
-            LblNorth.Text = CStr(My.Settings.Nname) & "- Tricks " & CStr(VarsAndSetup.TricksN)
+            LblNorth.Text = My.Settings.Nname & "- Tricks " & VarsAndSetup.TricksN
         ElseIf VarsAndSetup.TrickWinner = VarsAndSetup.WH.EHand Then
             VarsAndSetup.TricksE += 1
             ' East's tricks count toward West's team total.
             VarsAndSetup.TrickTeamsW += 1
             LblTheirMade.Text = CStr(VarsAndSetup.TrickTeamsW)
-            LblEast.Text = CStr(My.Settings.Ename) + " Tricks " + CStr(VarsAndSetup.TricksE)
+            LblEast.Text = My.Settings.Ename + " Tricks " + CStr(VarsAndSetup.TricksE)
         End If
         VarsAndSetup.PauseIt()
         JustMoveCardsOut()
@@ -426,19 +426,19 @@ CardChosen:
             CheckBidMade()
         Else
             If VarsAndSetup.TrickWinner = VarsAndSetup.WH.Phand Then
-                VarsAndSetup.UpdateStatus(CStr(My.Settings.Pname) + " you won the trick, please click card to play.", 1)
+                VarsAndSetup.UpdateStatus(My.Settings.Pname + " you won the trick, please click card to play.", 1)
                 VarsAndSetup.WhoStarts = VarsAndSetup.WH.Phand
                 PlayHand(VarsAndSetup.WH.Phand)
             ElseIf VarsAndSetup.TrickWinner = VarsAndSetup.WH.EHand Then
-                VarsAndSetup.UpdateStatus(CStr(My.Settings.Ename) + " won this trick and will now lead a card.", 1)
+                VarsAndSetup.UpdateStatus(My.Settings.Ename + " won this trick and will now lead a card.", 1)
                 VarsAndSetup.WhoStarts = VarsAndSetup.WH.EHand
                 PlayHand(VarsAndSetup.WH.EHand)
             ElseIf VarsAndSetup.TrickWinner = VarsAndSetup.WH.WHand Then
-                VarsAndSetup.UpdateStatus(CStr(My.Settings.Wname) + " won this trick and will now lead a card.", 1)
+                VarsAndSetup.UpdateStatus(My.Settings.Wname + " won this trick and will now lead a card.", 1)
                 VarsAndSetup.WhoStarts = VarsAndSetup.WH.WHand
                 PlayHand(VarsAndSetup.WH.WHand)
             ElseIf VarsAndSetup.TrickWinner = VarsAndSetup.WH.NHand Then
-                VarsAndSetup.UpdateStatus(CStr(My.Settings.Nname) + " won this trick and will now lead a card.", 1)
+                VarsAndSetup.UpdateStatus(My.Settings.Nname + " won this trick and will now lead a card.", 1)
                 VarsAndSetup.WhoStarts = VarsAndSetup.WH.NHand
                 PlayHand(VarsAndSetup.WH.NHand)
             End If

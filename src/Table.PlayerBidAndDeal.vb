@@ -175,7 +175,7 @@ Partial Public Class Table
             Card.Size = New System.Drawing.Size(71, 96)
             ' Tag holds the card's index, 1 to 54, so a click can be matched to Cards and CDs.
             ' Index 0 of both arrays is never used.
-            Card.Tag = CShort(t)
+            Card.Tag = t
             Card.Parent = Me
             AddHandler Card.Click, AddressOf card_click
             CDs(t) = Card

@@ -293,22 +293,22 @@ Exit1:
             TricksP += 1
             TricksTeamP += 1
             LblYourMade.Text = CStr(TricksTeamP)
-            LblPlayer.Text = My.Settings.Pname & "  Tricks: " & CStr(TricksP)
+            LblPlayer.Text = My.Settings.Pname & "  Tricks: " & TricksP
         ElseIf TrickWinner = WH.WHand Then
             TricksW += 1
             TrickTeamsW += 1
             LblTheirMade.Text = CStr(TrickTeamsW)
-            LblWest.Text = My.Settings.Wname & " Tricks: " & CStr(TricksW)
+            LblWest.Text = My.Settings.Wname & " Tricks: " & TricksW
         ElseIf TrickWinner = WH.NHand Then
             TricksN += 1
             TricksTeamP += 1
             LblYourMade.Text = CStr(TricksTeamP)
-            LblNorth.Text = My.Settings.Nname & " Tricks: " & CStr(TricksN)
+            LblNorth.Text = My.Settings.Nname & " Tricks: " & TricksN
         ElseIf TrickWinner = WH.EHand Then
             TricksE += 1
             TrickTeamsW += 1
             LblTheirMade.Text = CStr(TrickTeamsW)
-            LblEast.Text = My.Settings.Ename & " Tricks: " & CStr(TricksE)
+            LblEast.Text = My.Settings.Ename & " Tricks: " & TricksE
         End If
         ' The cards are cleared before the last-trick check, so the final trick is also removed
         ' before CheckBidMade runs.
