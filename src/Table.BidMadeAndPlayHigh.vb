@@ -1,7 +1,6 @@
 Imports Bid_Whist.VarsAndSetup.WH
 Imports Bid_Whist.VarsAndSetup.ValHigh
 Imports Bid_Whist.VarsAndSetup.Suits
-Imports Bid_Whist.VarsAndSetup.ValLow
 Imports Bid_Whist.VarsAndSetup.HighLow
 
 Partial Public Class Table

@@ -1,6 +1,3 @@
-Imports System.ComponentModel
-Imports System.Media
-
 Partial Public Class Table
     Inherits System.Windows.Forms.Form
 

@@ -1,8 +1,6 @@
 Option Explicit On
 Option Strict On
 
-Imports System.Math
-
 Partial Public Class Table
     Inherits System.Windows.Forms.Form
 

@@ -1,4 +1,3 @@
-Imports Bid_Whist.VarsAndSetup
 Imports System.Windows.Forms.Application
 
 Partial Public Class Table
