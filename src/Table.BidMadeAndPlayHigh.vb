@@ -44,9 +44,9 @@ Partial Public Class Table
             End If
         ElseIf BidWinner = WHand Or BidWinner = EHand Then
             If Trumps = NoSuit Then
-                PointsWTeam = PointsWTeam + GetThePoints(True, TeamBidW, TrickTeamsW, WHand)
+                PointsWTeam = PointsWTeam + GetThePoints(True, TeamBidW, TricksTeamW, WHand)
             Else
-                PointsWTeam = PointsWTeam + GetThePoints(False, TeamBidW, TrickTeamsW, WHand)
+                PointsWTeam = PointsWTeam + GetThePoints(False, TeamBidW, TricksTeamW, WHand)
             End If
 
             LblTheirScore.Text = PointsWTeam

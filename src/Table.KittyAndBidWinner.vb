@@ -488,7 +488,7 @@ Partial Public Class Table
 
         ' Bid and High are indexed by seat: 1 for the player, 2 West, 3 North, 4 East. Player and
         ' North share TeamBidP, TricksTeamP and lblYourBid, while West and East share TeamBidW,
-        ' TrickTeamsW and LblTheirBid.
+        ' TricksTeamW and LblTheirBid.
         Select Case WhichPlayer
 
             Case WH.Phand
@@ -540,11 +540,11 @@ Partial Public Class Table
                 TeamBidW = Bid(2)
                 TricksW = TricksW + 1
 
-                TrickTeamsW = TrickTeamsW + 1
+                TricksTeamW = TricksTeamW + 1
 
-                LblTheirMade.Text = TrickTeamsW
+                LblTheirMade.Text = TricksTeamW
                 LblWest.Text = My.Settings.Wname & " Tricks: " & TricksW
-                LblTheirMade.Text = TrickTeamsW
+                LblTheirMade.Text = TricksTeamW
                 LblNorth.Text = My.Settings.Nname
                 LblPlayer.Text = My.Settings.Pname
                 LblEast.Text = My.Settings.Ename
@@ -601,9 +601,9 @@ Partial Public Class Table
                 TeamBidW = Bid(4)
                 TricksE = TricksE + 1
 
-                TrickTeamsW = TrickTeamsW + 1
+                TricksTeamW = TricksTeamW + 1
 
-                LblTheirMade.Text = TrickTeamsW
+                LblTheirMade.Text = TricksTeamW
                 LblEast.Text = My.Settings.Ename & " Tricks: " & TricksE
                 LblNorth.Text = My.Settings.Nname
                 LblWest.Text = My.Settings.Wname

@@ -390,8 +390,8 @@ CardChosen:
                 PlayFourthCardLowNT(VarsAndSetup.WH.NHand)
                 VarsAndSetup.PlayingFourth = VarsAndSetup.WH.NHand
         End Select
-        ' GetWinnerTrickLowNt sets TrickWinner, which drives both the tally and the next lead.
-        GetWinnerTrickLowNt()
+        ' GetWinnerTrickLowNT sets TrickWinner, which drives both the tally and the next lead.
+        GetWinnerTrickLowNT()
         If VarsAndSetup.TrickWinner = VarsAndSetup.WH.Phand Then
             VarsAndSetup.TricksP += 1
             VarsAndSetup.TricksTeamP += 1
@@ -399,8 +399,8 @@ CardChosen:
             LblPlayer.Text = My.Settings.Pname + " Tricks " + CStr(VarsAndSetup.TricksP)
         ElseIf VarsAndSetup.TrickWinner = VarsAndSetup.WH.WHand Then
             VarsAndSetup.TricksW += 1
-            VarsAndSetup.TrickTeamsW += 1
-            LblTheirMade.Text = CStr(VarsAndSetup.TrickTeamsW)
+            VarsAndSetup.TricksTeamW += 1
+            LblTheirMade.Text = CStr(VarsAndSetup.TricksTeamW)
             LblWest.Text = My.Settings.Wname & " Tricks " & VarsAndSetup.TricksW
         ElseIf VarsAndSetup.TrickWinner = VarsAndSetup.WH.NHand Then
             VarsAndSetup.TricksN += 1
@@ -411,8 +411,8 @@ CardChosen:
         ElseIf VarsAndSetup.TrickWinner = VarsAndSetup.WH.EHand Then
             VarsAndSetup.TricksE += 1
             ' East's tricks count toward West's team total.
-            VarsAndSetup.TrickTeamsW += 1
-            LblTheirMade.Text = CStr(VarsAndSetup.TrickTeamsW)
+            VarsAndSetup.TricksTeamW += 1
+            LblTheirMade.Text = CStr(VarsAndSetup.TricksTeamW)
             LblEast.Text = My.Settings.Ename + " Tricks " + CStr(VarsAndSetup.TricksE)
         End If
         VarsAndSetup.PauseIt()

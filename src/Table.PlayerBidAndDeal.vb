@@ -313,7 +313,7 @@ Partial Public Class Table
         Swapping = False
         NumTricksPlayed = 0
         TricksTeamP = 0
-        TrickTeamsW = 0
+        TricksTeamW = 0
 
     End Sub
 

@@ -287,7 +287,7 @@ Exit1:
         End Select
 
         GetWinnerTrickHigh()
-        ' Player and North add to TricksTeamP, and West and East add to TrickTeamsW. This makes
+        ' Player and North add to TricksTeamP, and West and East add to TricksTeamW. This makes
         ' the partnerships player with North and West with East.
         If TrickWinner = WH.Phand Then
             TricksP += 1
@@ -296,8 +296,8 @@ Exit1:
             LblPlayer.Text = My.Settings.Pname & "  Tricks: " & TricksP
         ElseIf TrickWinner = WH.WHand Then
             TricksW += 1
-            TrickTeamsW += 1
-            LblTheirMade.Text = CStr(TrickTeamsW)
+            TricksTeamW += 1
+            LblTheirMade.Text = CStr(TricksTeamW)
             LblWest.Text = My.Settings.Wname & " Tricks: " & TricksW
         ElseIf TrickWinner = WH.NHand Then
             TricksN += 1
@@ -306,8 +306,8 @@ Exit1:
             LblNorth.Text = My.Settings.Nname & " Tricks: " & TricksN
         ElseIf TrickWinner = WH.EHand Then
             TricksE += 1
-            TrickTeamsW += 1
-            LblTheirMade.Text = CStr(TrickTeamsW)
+            TricksTeamW += 1
+            LblTheirMade.Text = CStr(TricksTeamW)
             LblEast.Text = My.Settings.Ename & " Tricks: " & TricksE
         End If
         ' The cards are cleared before the last-trick check, so the final trick is also removed

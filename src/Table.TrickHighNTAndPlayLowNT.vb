@@ -312,7 +312,7 @@ Partial Public Class Table
         GetWinnerTrickHighNT()
 
         ' Each win raises the seat's own count and its team count: Phand and NHand feed
-        ' TricksTeamP, WHand and EHand feed TrickTeamsW.
+        ' TricksTeamP, WHand and EHand feed TricksTeamW.
         If TrickWinner = WH.Phand Then
             TricksP += 1
             TricksTeamP += 1
@@ -321,8 +321,8 @@ Partial Public Class Table
         Else
             If TrickWinner = WH.WHand Then
                 TricksW += 1
-                TrickTeamsW += 1
-                LblTheirMade.Text = TrickTeamsW
+                TricksTeamW += 1
+                LblTheirMade.Text = TricksTeamW
                 LblWest.Text = My.Settings.Wname & " Tricks " & TricksW
             Else
                 If TrickWinner = WH.NHand Then
@@ -333,8 +333,8 @@ Partial Public Class Table
                 Else
                     If TrickWinner = WH.EHand Then
                         TricksE += 1
-                        TrickTeamsW += 1
-                        LblTheirMade.Text = TrickTeamsW
+                        TricksTeamW += 1
+                        LblTheirMade.Text = TricksTeamW
                         LblEast.Text = My.Settings.Ename & " Tricks " & TricksE
                     End If
                 End If

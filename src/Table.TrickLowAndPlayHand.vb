@@ -121,8 +121,8 @@ Partial Public Class Table
 
         ElseIf TrickWinner = WH.WHand Then
             TricksW += 1
-            TrickTeamsW += 1
-            LblTheirMade.Text = TrickTeamsW
+            TricksTeamW += 1
+            LblTheirMade.Text = TricksTeamW
             LblWest.Text = My.Settings.Wname & " Tricks: " & TricksW
         ElseIf TrickWinner = WH.NHand Then
             TricksN += 1
@@ -131,8 +131,8 @@ Partial Public Class Table
             LblNorth.Text = My.Settings.Nname & " Tricks: " & TricksN
         ElseIf TrickWinner = WH.EHand Then
             TricksE += 1
-            TrickTeamsW += 1
-            LblTheirMade.Text = TrickTeamsW
+            TricksTeamW += 1
+            LblTheirMade.Text = TricksTeamW
             LblEast.Text = My.Settings.Ename & " Tricks: " & TricksE
         End If
 

@@ -464,9 +464,9 @@ Partial Public Class Table
 			' tricks adds 2. Only a Phand or WHand bidder triggers this; a set NHand or EHand
 			' gives no bonus here.
 			If My.Settings.ScoringTwo And Who = WH.Phand Then
-				If TrickTeamsW > 7 Then
-					PointsWTeam = PointsWTeam + (TrickTeamsW - 7)
-					MessageBox.Show(My.Settings.Pname & " as you were set their team gain " & (TrickTeamsW - 7) & " for tricks made over 7.", "Their gain", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+				If TricksTeamW > 7 Then
+					PointsWTeam = PointsWTeam + (TricksTeamW - 7)
+					MessageBox.Show(My.Settings.Pname & " as you were set their team gain " & (TricksTeamW - 7) & " for tricks made over 7.", "Their gain", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
 					LblTheirScore.Text = PointsWTeam
 				End If
 			End If

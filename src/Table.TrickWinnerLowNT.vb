@@ -6,7 +6,7 @@ Partial Class Table
     ''' diamonds 1-13, clubs 14-26, hearts 27-39, spades 40-52. Only cards inside the led suit's
     ''' block are considered, so an off-suit card can never take the trick.
     ''' </summary>
-    Public Sub GetWinnerTrickLowNt()
+    Public Sub GetWinnerTrickLowNT()
         Dim b As Integer
         ' StartSuit holds one value, so at most one of the four suit blocks below runs.
         If VarsAndSetup.StartSuit = VarsAndSetup.Suits.Diamonds Then

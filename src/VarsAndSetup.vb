@@ -157,7 +157,7 @@ Module VarsAndSetup
     Public PlayersTurn, PlayerHasPlayed, GameStarted, BiddingOver, DealerBids, GettingDealer As Boolean
     Public CarryOn, Swapping, PlayingHigh, BidMade, HighLowMade As Boolean
     Public SwapNum As Integer
-    Public TricksP, TricksW, TricksN, TricksE, TricksTeamP, TrickTeamsW As Integer
+    Public TricksP, TricksW, TricksN, TricksE, TricksTeamP, TricksTeamW As Integer
     Public TeamBidP, TeamBidW, PointsPTeam, PointsWTeam As Integer
     Public NumTricksPlayed As Integer
     Public DelayMs As Integer

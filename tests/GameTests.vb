@@ -294,7 +294,7 @@ Public Class GameTests
                  Assert.Equal(-8, Run("GetThePoints", True, 4, 9, WH.Phand))
                  Assert.Equal(0, PointsWTeam)
                  Settings.ScoringTwo = True
-                 TrickTeamsW = 9
+                 TricksTeamW = 9
                  Assert.Equal(-5, Run("GetThePoints", False, 5, 4, WH.Phand))
                  Assert.Equal(2, PointsWTeam)
                  Settings.ScoringTwo = False
