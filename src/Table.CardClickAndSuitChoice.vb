@@ -4,7 +4,6 @@ Partial Public Class Table
     Private Sub card_click(sender As Object, e As System.Windows.Forms.MouseEventArgs)
 
         Dim Ct As Integer
-        Dim AllCards() As PictureBox
 
         If (Not GameStarted) Then
             Exit Sub
@@ -12,7 +11,6 @@ Partial Public Class Table
         If (Not PlayersTurn) Then
             Exit Sub
         End If
-        Ct = 0
         Ct = sender.Tag
         ' Only the player's own cards that are still in hand can be clicked. Cards in other hands,
         ' in the kitty, or already played are ignored.
@@ -47,10 +45,8 @@ Partial Public Class Table
                 Else
                     SwapNum += 1
                     Cards(Ct).NotWanted = True
-                    ' Arrays are reference types, so raising the picture box moves the displayed
-                    ' card itself. It is lifted by 20 pixels to show that it has been marked.
-                    AllCards = CDs
-                    AllCards(Ct).Top -= 20
+                    ' The card is lifted by 20 pixels to show that it has been marked.
+                    CDs(Ct).Top -= 20
 
                 End If
             End If

@@ -15,7 +15,7 @@ Partial Public Class Table
         Dim intCardTypeCount1 As Integer
         Dim intCardTypeCount2 As Integer
         Dim intCardTypeCount3 As Integer
-        Dim intCardCount As Integer
+        Dim intCardLeft As Integer
 
         ' When TempTrumps(1) names a suit, the jokers (cards 53 and 54) take the trump suit and
         ' are laid out with it. A joker left with NoSuit matches none of the four passes below and
@@ -27,7 +27,7 @@ Partial Public Class Table
         End If
         ' Cards go on the row at top 490, 40 pixels apart from left 25: diamonds, then clubs,
         ' hearts and spades. For 18 cards the last sits at 25 + 17 × 40 = 705.
-        intCardCount = 25
+        intCardLeft = 25
 
         ' then they are sorted by diamonds, clubs, hearts and spades all into
         ' playing trumps, but NOT No Trump
@@ -40,9 +40,9 @@ Partial Public Class Table
                     CDs(intCardTypeCount).Image = Cards(intCardTypeCount).Img
                     CDs(intCardTypeCount).BringToFront()
                     CDs(intCardTypeCount).Top = 490
-                    CDs(intCardTypeCount).Left = intCardCount
+                    CDs(intCardTypeCount).Left = intCardLeft
 
-                    intCardCount = intCardCount + 40
+                    intCardLeft = intCardLeft + 40
 
                 End If
 
@@ -56,9 +56,9 @@ Partial Public Class Table
                     CDs(intCardTypeCount1).Image = Cards(intCardTypeCount1).Img
                     CDs(intCardTypeCount1).BringToFront()
                     CDs(intCardTypeCount1).Top = 490
-                    CDs(intCardTypeCount1).Left = intCardCount
+                    CDs(intCardTypeCount1).Left = intCardLeft
 
-                    intCardCount = intCardCount + 40
+                    intCardLeft = intCardLeft + 40
                 End If
 
             End If
@@ -70,9 +70,9 @@ Partial Public Class Table
                     CDs(intCardTypeCount2).Image = Cards(intCardTypeCount2).Img
                     CDs(intCardTypeCount2).BringToFront()
                     CDs(intCardTypeCount2).Top = 490
-                    CDs(intCardTypeCount2).Left = intCardCount
+                    CDs(intCardTypeCount2).Left = intCardLeft
 
-                    intCardCount = intCardCount + 40
+                    intCardLeft = intCardLeft + 40
 
                 End If
             End If
@@ -84,9 +84,9 @@ Partial Public Class Table
                     CDs(intCardTypeCount3).Image = Cards(intCardTypeCount3).Img
                     CDs(intCardTypeCount3).BringToFront()
                     CDs(intCardTypeCount3).Top = 490
-                    CDs(intCardTypeCount3).Left = intCardCount
+                    CDs(intCardTypeCount3).Left = intCardLeft
 
-                    intCardCount = intCardCount + 40
+                    intCardLeft = intCardLeft + 40
 
                 End If
             End If
@@ -105,12 +105,9 @@ Partial Public Class Table
         ' Kitty cards overlap 25 pixels apart. West stacks down from top 188 at left 120 and East
         ' down from 188 at left 500. North and the player run across from left 200, at tops 169
         ' and 340, so six cards span lefts 200 to 325.
-        Dim Kcount1 As Integer = 188
-        Dim TempKCount2 As Integer = 188
-        Dim TempKCount As Integer = 50
-
-        ' The starting value 50 is always replaced by 200 here.
-        TempKCount = 200
+        Dim WestKittyTop As Integer = 188
+        Dim EastKittyTop As Integer = 188
+        Dim KittyLeft As Integer = 200
 
         Select Case Who
             Case WH.WHand
@@ -121,9 +118,9 @@ Partial Public Class Table
 
                     If Cards(x).Position = WH.Kitty Then
                         CDs(x).Image = Cards(x).Img
-                        CDs(x).Top = Kcount1
+                        CDs(x).Top = WestKittyTop
                         CDs(x).Left = 120
-                        Kcount1 = Kcount1 + 25
+                        WestKittyTop = WestKittyTop + 25
                         CDs(x).BringToFront()
 
                     End If
@@ -135,9 +132,9 @@ Partial Public Class Table
 
                     If Cards(x).Position = WH.Kitty Then
                         CDs(x).Image = Cards(x).Img
-                        CDs(x).Top = TempKCount2
+                        CDs(x).Top = EastKittyTop
                         CDs(x).Left = 500
-                        TempKCount2 = TempKCount2 + 25
+                        EastKittyTop = EastKittyTop + 25
                         CDs(x).BringToFront()
 
                     End If
@@ -153,8 +150,8 @@ Partial Public Class Table
                     If Cards(x).Position = WH.Kitty Then
                         CDs(x).Image = Cards(x).Img
                         CDs(x).Top = 169
-                        CDs(x).Left = TempKCount
-                        TempKCount = TempKCount + 25
+                        CDs(x).Left = KittyLeft
+                        KittyLeft = KittyLeft + 25
                         CDs(x).BringToFront()
 
                     End If
@@ -175,8 +172,8 @@ Partial Public Class Table
 
                         CDs(x).Image = Cards(x).Img
                         CDs(x).Top = 340
-                        CDs(x).Left = TempKCount
-                        TempKCount = TempKCount + 25
+                        CDs(x).Left = KittyLeft
+                        KittyLeft = KittyLeft + 25
                         CDs(x).BringToFront()
 
                     End If
