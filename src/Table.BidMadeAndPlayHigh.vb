@@ -88,10 +88,10 @@ Partial Public Class Table
                     ' already been played.
                     If Cards(54).Position = Who Then
                         Card = 54
-                        GoTo 2 'jump forward
+                        GoTo CardChosen 'jump forward
                     ElseIf Cards(53).Position = Who And CardPlayed(54) = True Then
                         Card = 53
-                        GoTo 2 'jump forward
+                        GoTo CardChosen 'jump forward
                     End If
                     For XCard = 1 To 54
                         If Cards(XCard).Position = Who Then
@@ -100,7 +100,7 @@ Partial Public Class Table
                                 ' card can take the trick.
                                 If Cards(XCard).ValueHigh > Cards(SecondCard).ValueHigh Then
                                     Card = XCard
-                                    GoTo 2 'jump forward
+                                    GoTo CardChosen 'jump forward
                                 End If
                             End If
                         End If
@@ -113,7 +113,7 @@ Partial Public Class Table
                         If Cards(XCard).Position = Who Then
                             If Cards(XCard).btSuit = Trumps Then
                                 Card = XCard
-                                GoTo 2 'jump forward
+                                GoTo CardChosen 'jump forward
                             End If
                         End If
                     Next XCard
@@ -135,7 +135,7 @@ Partial Public Class Table
                     For XCard = 1 To 54
                         If Cards(XCard).Position = Who And Cards(XCard).btSuit = StartSuit And Cards(XCard).ValueHigh > Cards(SecondCard).ValueHigh Then
                             Card = XCard
-                            GoTo 2 'jump forward
+                            GoTo CardChosen 'jump forward
                         End If
                     Next XCard
                     Card = LowestCardSuit(StartSuit, Who, HighPlay)
@@ -147,17 +147,17 @@ Partial Public Class Table
             ElseIf StartSuit = Trumps And SecondSuit = Trumps Then
                 If Cards(54).Position = Who Then
                     Card = 54
-                    GoTo 2 'jump forward
+                    GoTo CardChosen 'jump forward
                 ElseIf Cards(53).Position = Who And CardPlayed(54) = True Then
                     Card = 53
-                    GoTo 2 'jump forward
+                    GoTo CardChosen 'jump forward
                 Else
                     For XCard = 1 To 54
                         If Cards(XCard).Position = Who Then
                             If Cards(XCard).btSuit = Trumps Then
                                 If Cards(XCard).ValueHigh > Cards(SecondCard).ValueHigh Then
                                     Card = XCard
-                                    GoTo 2 'jump forward
+                                    GoTo CardChosen 'jump forward
                                 End If
                             End If
                         End If
@@ -169,7 +169,7 @@ Partial Public Class Table
                 Card = LowestCardSuit(StartSuit, Who, HighPlay)
             End If
         End If
-2:
+CardChosen:
         ' Card is still 0 only if nothing was chosen; the first card held in card-number order is
         ' taken.
         If Card = 0 Then
@@ -208,7 +208,7 @@ Partial Public Class Table
                     If Cards(XCard).Position = Who Then
                         If Cards(XCard).btSuit = Trumps Then
                             Card = XCard
-                            GoTo 2 'jump forward
+                            GoTo CardChosen 'jump forward
                         End If
                     End If
                 Next XCard
@@ -225,7 +225,7 @@ Partial Public Class Table
                         If Cards(XCard).btSuit = StartSuit Then
                             If Cards(XCard).ValueHigh > Cards(StartCard).ValueHigh Then
                                 Card = XCard
-                                GoTo 2 'jump forward
+                                GoTo CardChosen 'jump forward
                             End If
                         End If
                     End If
@@ -233,7 +233,7 @@ Partial Public Class Table
                 Card = LowestCardSuit(StartSuit, Who, HighPlay)
             End If
         End If
-2:
+CardChosen:
         ' This fallback has no Exit For, so it takes the highest-numbered card held, while the
         ' third- and fourth-card fallbacks take the lowest-numbered one.
         If Card = -1 Then
@@ -269,10 +269,10 @@ Partial Public Class Table
                 If StartSuit = Trumps Then
                     If Cards(54).Position = Who Then
                         Card = 54
-                        GoTo 2 'jump forward
+                        GoTo CardChosen 'jump forward
                     ElseIf Cards(53).Position = Who And CardPlayed(54) = True Then
                         Card = 53
-                        GoTo 2 'jump forward
+                        GoTo CardChosen 'jump forward
                     End If
                 End If
                 ' Start card is ahead of the third card, a lower card of the suit or a discard, so a
@@ -283,7 +283,7 @@ Partial Public Class Table
                             If Cards(XCard).btSuit = StartSuit Then
                                 If Cards(XCard).ValueHigh > Cards(StartCard).ValueHigh Then
                                     Card = XCard
-                                    GoTo 2 'jump forward
+                                    GoTo CardChosen 'jump forward
                                 End If
                             End If
                         End If
@@ -297,7 +297,7 @@ Partial Public Class Table
                                 If Cards(XCard).btSuit = StartSuit Then
                                     If Cards(XCard).ValueHigh > Cards(ThirdCard).ValueHigh Then
                                         Card = XCard
-                                        GoTo 2 'jump forward
+                                        GoTo CardChosen 'jump forward
                                     End If
                                 End If
                             End If
@@ -318,7 +318,7 @@ Partial Public Class Table
                             If Cards(XCard).Position = Who Then
                                 If Cards(XCard).btSuit = Trumps Then
                                     Card = XCard
-                                    GoTo 2 'jump forward
+                                    GoTo CardChosen 'jump forward
                                 End If
                             End If
                         Next XCard
@@ -332,7 +332,7 @@ Partial Public Class Table
                         If Cards(XCard).btSuit = Trumps Then
                             If Cards(XCard).ValueHigh > Cards(ThirdCard).ValueHigh Then
                                 Card = XCard
-                                GoTo 2  'jump forward
+                                GoTo CardChosen  'jump forward
                             End If
                         End If
                     End If
@@ -341,7 +341,7 @@ Partial Public Class Table
             ' Every void path that did not jump to 2 ends here with the lowest card in the hand.
             Card = GetLowestCardHand(Who, HighPlay, False)
         End If
-2:
+CardChosen:
         ' The first card held in card-number order is taken when nothing was chosen above.
         If Card = -1 Then
             For XCard = 1 To 54

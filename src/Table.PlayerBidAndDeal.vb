@@ -63,7 +63,7 @@ Partial Public Class Table
 
     Private Sub ButtonContinue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonContinue.Click
         If Swapping Then
-            Dim TmpTop As Integer, i As Integer, c As Integer
+            Dim KittyLeft As Integer, i As Integer, c As Integer
 
             'Checks that user doesn't put Jokers back
             If Trumps = Suits.NoSuit Then
@@ -92,7 +92,7 @@ Partial Public Class Table
                 UpdateStatus(My.Settings.Pname & " you must click 6 cards to discard before clicking Continue", 1)
             Else
                 'Checks the cards
-                TmpTop = 190 'Starting Left of Kitty Cards
+                KittyLeft = 190 'Starting Left of Kitty Cards
                 For i = 1 To 54
                     'Checks to see if card is in player's hand
                     If Cards(i).Position = WH.Phand Then
@@ -101,8 +101,8 @@ Partial Public Class Table
                             Cards(i).Position = WH.Kitty
                             ' Discards are laid out from Left 190 in steps of 20, so six cards sit
                             ' at 190 to 290.
-                            CDs(i).Location = New Point(TmpTop, 340)
-                            TmpTop = TmpTop + 20
+                            CDs(i).Location = New Point(KittyLeft, 340)
+                            KittyLeft = KittyLeft + 20
                         End If
                     End If
                 Next

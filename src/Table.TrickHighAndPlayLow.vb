@@ -415,12 +415,12 @@ Exit1:
             ElseIf StartSuit = Trumps And SecondSuit = Trumps Then
                 If Cards(54).Position = Who Then
                     CardToPlay = 54
-                    GoTo exit1
+                    GoTo Exit1
                 End If
-                If Cards(53).Position = Who And CardPlayed(54) Then CardToPlay = 53 : GoTo exit1
+                If Cards(53).Position = Who And CardPlayed(54) Then CardToPlay = 53 : GoTo Exit1
                 For I = 1 To 54
                     If Cards(I).Position = Who And SecondSuit = StartSuit Then
-                        If Cards(I).btSuit = StartSuit And Cards(I).ValueLow > Cards(SecondCard).ValueLow Then CardToPlay = I : GoTo exit1
+                        If Cards(I).btSuit = StartSuit And Cards(I).ValueLow > Cards(SecondCard).ValueLow Then CardToPlay = I : GoTo Exit1
                     End If
                 Next
                 CardToPlay = LowestCardSuit(StartSuit, Who, HighLow.LowPlay)
@@ -432,7 +432,7 @@ Exit1:
                     If Cards(I).Position = Who And Cards(I).btSuit = StartSuit Then
                         If Cards(I).ValueLow > Cards(SecondCard).ValueLow Then
                             CardToPlay = I
-                            GoTo exit1
+                            GoTo Exit1
                         End If
                     End If
                 Next
@@ -451,13 +451,13 @@ Exit1:
                 If SecondSuit = Trumps Then
                     If Cards(54).Position = Who Then
                         CardToPlay = 54
-                        GoTo exit1
+                        GoTo Exit1
                     End If
-                    If Cards(53).Position = Who And CardPlayed(54) Then CardToPlay = 53 : GoTo exit1
+                    If Cards(53).Position = Who And CardPlayed(54) Then CardToPlay = 53 : GoTo Exit1
                     For I = 1 To 54
                         If Cards(I).Position = Who Then
                             If Cards(I).btSuit = Trumps Then
-                                If Cards(I).ValueLow > Cards(SecondCard).ValueLow Then CardToPlay = I : GoTo exit1
+                                If Cards(I).ValueLow > Cards(SecondCard).ValueLow Then CardToPlay = I : GoTo Exit1
                             End If
                         End If
                     Next
@@ -469,7 +469,7 @@ Exit1:
 
                             If Cards(J).btSuit = Trumps Then
                                 CardToPlay = J
-                                GoTo exit1
+                                GoTo Exit1
                             End If
                         End If
                     Next
@@ -482,7 +482,7 @@ Exit1:
             CardToPlay = ThirdCard
         End If
 
-exit1:
+Exit1:
         ' This backstop takes the first held card by index.
         If CardToPlay = 0 Then
             For K = 1 To 54

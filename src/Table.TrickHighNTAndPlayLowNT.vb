@@ -31,9 +31,9 @@ Partial Public Class Table
                                         (Cards(i).ValueHighNT) > Cards(ThirdCard).ValueHighNT And _
                                         (Cards(i).ValueHighNT) > Cards(SecondCard).ValueHighNT Then
                                     Highest = i
-                                    ' GoTo 5 skips the lowest-card fallback below, which would
+                                    ' GoTo CardChosen skips the lowest-card fallback below, which would
                                     ' otherwise overwrite the chosen card.
-                                    GoTo 5
+                                    GoTo CardChosen
                                 End If
                             End If
                         End If
@@ -48,7 +48,7 @@ Partial Public Class Table
                                 If (Cards(i).ValueHighNT) > Cards(StartCard).ValueHighNT And _
                                         (Cards(i).ValueHighNT) > Cards(ThirdCard).ValueHighNT Then
                                     Highest = i
-                                    GoTo 5
+                                    GoTo CardChosen
                                 End If
                             End If
                         End If
@@ -62,7 +62,7 @@ Partial Public Class Table
                                 If (Cards(i).ValueHighNT) > Cards(StartCard).ValueHighNT And _
                                         (Cards(i).ValueHighNT) > Cards(SecondCard).ValueHighNT Then
                                     Highest = i
-                                    GoTo 5
+                                    GoTo CardChosen
                                 End If
                             End If
                         End If
@@ -75,7 +75,7 @@ Partial Public Class Table
                             If Cards(i).btSuit = StartSuit Then
                                 If (Cards(i).ValueHighNT) > Cards(StartCard).ValueHighNT Then
                                     Highest = i
-                                    GoTo 5
+                                    GoTo CardChosen
                                 End If
                             End If
                         End If
@@ -89,7 +89,7 @@ Partial Public Class Table
             ' Void in the led suit, so a discard is chosen.
             Highest = GetLowestCardHand(Who, HighLow.HighPlay, True)
         End If
-5:
+CardChosen:
         ' Last resort when nothing was chosen: the first card Who holds, scanning upward.
         If Highest = -1 Then
             For i = 1 To 52
@@ -117,7 +117,7 @@ Partial Public Class Table
             If Cards(i).Position = Who Then
                 If Cards(i).ValueHighNT = ValHighNT.Ace Then
                     Highest = i
-                    GoTo 5
+                    GoTo CardChosen
 
                 End If
             End If
@@ -128,50 +128,50 @@ Partial Public Class Table
         If CardPlayed(13) Then
             If Cards(12).Position = Who Then
                 Highest = 12
-                GoTo 5
+                GoTo CardChosen
             End If
         End If
         If CardPlayed(26) Then
             If Cards(25).Position = Who Then
                 Highest = 25
-                GoTo 5
+                GoTo CardChosen
             End If
         End If
         If CardPlayed(39) Then
             If Cards(38).Position = Who Then
                 Highest = 38
-                GoTo 5
+                GoTo CardChosen
             End If
         End If
         If CardPlayed(52) Then
             If Cards(51).Position = Who Then
                 Highest = 51
-                GoTo 5
+                GoTo CardChosen
             End If
         End If
         ' One rank further down: with 13 and 12 both played, 11 heads diamonds.
         If CardPlayed(13) And CardPlayed(12) Then
             If Cards(11).Position = Who Then
                 Highest = 11
-                GoTo 5
+                GoTo CardChosen
             End If
         End If
         If CardPlayed(26) And CardPlayed(25) Then
             If Cards(24).Position = Who Then
                 Highest = 24
-                GoTo 5
+                GoTo CardChosen
             End If
         End If
         If CardPlayed(39) And CardPlayed(38) Then
             If Cards(37).Position = Who Then
                 Highest = 37
-                GoTo 5
+                GoTo CardChosen
             End If
         End If
         If CardPlayed(52) And CardPlayed(51) Then
             If Cards(50).Position = Who Then
                 Highest = 50
-                GoTo 5
+                GoTo CardChosen
             End If
         End If
 
@@ -179,32 +179,32 @@ Partial Public Class Table
         If CardPlayed(13) And CardPlayed(12) And CardPlayed(11) Then
             If Cards(10).Position = Who Then
                 Highest = 10
-                GoTo 5
+                GoTo CardChosen
             End If
         End If
         If CardPlayed(26) And CardPlayed(25) And CardPlayed(24) Then
             If Cards(23).Position = Who Then
                 Highest = 23
-                GoTo 5
+                GoTo CardChosen
             End If
         End If
         If CardPlayed(39) And CardPlayed(38) And CardPlayed(37) Then
             If Cards(36).Position = Who Then
                 Highest = 36
-                GoTo 5
+                GoTo CardChosen
             End If
         End If
         If CardPlayed(52) And CardPlayed(51) And CardPlayed(50) Then
             If Cards(49).Position = Who Then
                 Highest = 49
-                GoTo 5
+                GoTo CardChosen
             End If
         End If
 
         'no high low has been played yet at this point
         Highest = GetLowestCardHand(Who, HighLow.HighPlay, True)
 
-5:
+CardChosen:
         ' This fallback scans downward, so the highest-indexed card held is led; the fourth-seat
         ' fallback scans upward.
         If Highest = -1 Then

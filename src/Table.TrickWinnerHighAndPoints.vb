@@ -419,7 +419,7 @@ Partial Public Class Table
 
 	Private Function GetThePoints(ByVal NT As Boolean, ByVal TheBid As Integer, ByVal TricksMade As Integer, ByVal Who As WH) As Integer
 		Dim TheBidInTricks As Byte = 0
-		Dim PointsToLose As Integer = 0
+		Dim HandPoints As Integer = 0
 		' TheBidInTricks is the bid plus six, so a bid of 4 needs 10 of the 13 tricks. A bid
 		' outside 3 to 7 leaves it at 0, and any hand then counts as made.
 		Select Case TheBid
@@ -437,26 +437,26 @@ Partial Public Class Table
 		' Made: the bid plus one point per overtrick, doubled for no trumps. A bid of 4 taking 12
 		' tricks gives 4 + 2 = 6, or 12 in no trumps.
 		If TricksMade >= TheBidInTricks Then
-			PointsToLose = PointsToLose + TheBid
+			HandPoints = HandPoints + TheBid
 			If TricksMade > TheBidInTricks Then
-				PointsToLose = PointsToLose + (TricksMade - TheBidInTricks)
+				HandPoints = HandPoints + (TricksMade - TheBidInTricks)
 			End If
-			If NT Then PointsToLose = PointsToLose * 2
+			If NT Then HandPoints = HandPoints * 2
 			If Who = WH.Phand Then
-				MessageBox.Show(My.Settings.Pname & " you have gained " & PointsToLose & " in this hand.", "Points Gained", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+				MessageBox.Show(My.Settings.Pname & " you have gained " & HandPoints & " in this hand.", "Points Gained", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
 			Else
-				MessageBox.Show(My.Settings.Pname & " Their team have gained " & PointsToLose & " in this hand.", "Points Gained", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+				MessageBox.Show(My.Settings.Pname & " Their team have gained " & HandPoints & " in this hand.", "Points Gained", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
 			End If
 		Else
 			' Set: the result is negative and is the bid alone, with no per-trick penalty, doubled
 			' in no trumps. A bid of 5 in no trumps that is set returns -10.
-			If NT = False Then PointsToLose = PointsToLose - TheBid
-			If NT = True Then PointsToLose = PointsToLose - TheBid * 2
+			If NT = False Then HandPoints = HandPoints - TheBid
+			If NT = True Then HandPoints = HandPoints - TheBid * 2
 
 			If Who = WH.Phand Then
-				MessageBox.Show(My.Settings.Pname & " you have lost " & PointsToLose & " in this hand.", "Points Lost for being Set", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+				MessageBox.Show(My.Settings.Pname & " you have lost " & HandPoints & " in this hand.", "Points Lost for being Set", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
 			Else
-				MessageBox.Show(My.Settings.Pname & " Their team have lost " & PointsToLose & " in this hand.", "Points lost for being Set", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+				MessageBox.Show(My.Settings.Pname & " Their team have lost " & HandPoints & " in this hand.", "Points lost for being Set", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
 			End If
 
 			' With ScoringTwo on, defenders who took more than 7 tricks get the excess added
@@ -480,7 +480,7 @@ Partial Public Class Table
 				End If
 			End If
 		End If
-		GetThePoints = PointsToLose
+		GetThePoints = HandPoints
 	End Function
 
 End Class
